@@ -1984,7 +1984,7 @@ xc:
     Private Sub DataForm1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Gives RTB the width to the right of the control groups, less a 22-pixel gap.
         RTB.Width = Me.Width - (GroupBox2.Width + GroupBox2.Left + 22)
-        Dim Nomefile As String = "files\istituzione"
+        Dim Nomefile As String = "files/istituzione"
         Dim fileunico As Boolean = File.Exists(Nomefile)
         Dim contents As String
         If fileunico = True Then
@@ -2017,7 +2017,7 @@ xc:
     End Function
 
     Private Sub EditIstituzione_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditIstituzione.Leave
-        Dim Nomefile As String = "files\istituzione"
+        Dim Nomefile As String = "files/istituzione"
         Dim testo As String = EditIstituzione.Text.Trim()
         testo = String.Intern(testo)
         ' Overwrites files\istituzione with the trimmed school name every time the box loses
