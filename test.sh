@@ -5,7 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 
 pacchetti="mono-devel libgdiplus libmono-system-windows-forms4.0-cil libmono-system-data4.0-cil
-  libmono-sqlite4.0-cil xvfb xauth"
+  libmono-sqlite4.0-cil xvfb xauth cups printer-driver-cups-pdf"
 if [ "$(id -u)" = 0 ]; then
   mancanti=$(for p in $pacchetti; do dpkg -s "$p" >/dev/null 2>&1 || echo "$p"; done)
   if [ -n "$mancanti" ]; then
@@ -13,6 +13,8 @@ if [ "$(id -u)" = 0 ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends $mancanti
   fi
 fi
+
+bash stubs/stampante.sh
 
 pacchetti_nuget=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 console="$pacchetti_nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"

@@ -819,7 +819,7 @@ Public Class DataForm1
         Dim LC(15), gruppo(3, 3), dp As Integer
         Dim AreaRet As Rectangle
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim diax, diay As Integer
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
 
@@ -886,7 +886,7 @@ ripeti:
             Else
                 GoTo ripeti
             End If
-            f1 = New Bitmap("files\images\varie\" & CStr(dp) & ".png")
+            f1 = New Bitmap("files/images/varie/" & CStr(dp) & ".png")
             ' disegno
             Dim yi As Integer = ys + (60 * j)
 xc:
@@ -914,7 +914,7 @@ xc:
         Dim layout As New RectangleF
         Dim LC(9), gruppo(3, 4), alxc, larg, altz As Integer
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim diax, diay As Integer
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
         ' Ottengo le impostazioni della pagina per il documento
@@ -980,7 +980,7 @@ ripeti:
             Else
                 GoTo ripeti
             End If
-            f1 = New Bitmap("files\images\varie\" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
             ' disegno
             Dim yi As Integer = y - 30
 xc:
@@ -1009,7 +1009,7 @@ xc:
         Dim layout As New RectangleF
         Dim yt, altz, maxrang As Integer
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim diax, colorint, larg, aaltrg As Integer
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
         Dim ypar As Integer
@@ -1059,7 +1059,7 @@ xc:
             Loop While ImmagineList(qq)
             ImmagineList(qq) = True ' If the card is not present it follows that it is set as a selected and thus we set as taken (True)
 
-            f1 = New Bitmap("files\images\varie\" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
             e.Graphics.DrawString(stringa, MyFont, Brushes.Blue, y, ypar)
             e.Graphics.DrawImage(f1, 215, ypar - 10)
 
@@ -1090,7 +1090,7 @@ xc:
         Dim layout As New RectangleF
         Dim yt, altz, maxrang As Integer
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim larg, aaltrg, nummax, zz1 As Integer
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
         Dim ypar As Integer
@@ -1142,7 +1142,7 @@ xc:
             For zz1 = 1 To nummax
                 ' Pictures may repeat within a card, because only the count matters here.
                 qq = CInt(Rnd() * 14)
-                f1 = New Bitmap("files\images\varie\" & CStr(qq) & ".png")
+                f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
                 e.Graphics.DrawImage(f1, zz1 * yz, ypar)
             Next   ' zz1
             Do
@@ -1187,7 +1187,7 @@ xc:
         ' Definisco l'area della pagina dove scrivere il testo
         layout = New RectangleF(ys, yjc, larg, altz)
 
-        f = New Bitmap("files\images\cani\" & "0.png")
+        f = New Bitmap("files/images/cani/" & "0.png")
         yaltz = altz \ 7
         xlarg = larg \ 10
         stringa = "INSERISCI IL SEGNO magggiore(>) O minore(<) O uguale(=) TRA I DUE QUADRATI"
@@ -1331,7 +1331,7 @@ xc:
         ' Definisco l'area della pagina dove scrivere il testo
         layout = New RectangleF(ys, yjc, larg, altz)
 
-        f = New Bitmap("files\images\cani\" & "0.png")
+        f = New Bitmap("files/images/cani/" & "0.png")
         yaltz = altz \ 7
         xlarg = larg \ 10
         stringa = "Quanti di più? Colora un pallino per ciascun elemento in più."
@@ -1431,7 +1431,7 @@ xc:
         Dim dp As Integer
         Dim AreaRet As Rectangle
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim diax, diay As Integer
         Dim righe() As String = {"A", "B", "C", "D"}
         Dim colonne() As String = {"1", "2", "3", "4"}
@@ -1477,7 +1477,7 @@ xc:
         ' checks, so they may repeat.
         For z = 0 To 6
             dp = CInt(Rnd() * 9)
-            f1 = New Bitmap("files\images\varie\" & CStr(dp) & ".png")
+            f1 = New Bitmap("files/images/varie/" & CStr(dp) & ".png")
             ' disegno
             Dim yi As Integer = xs + (50 * z)
             diax = CInt(Rnd() * 3)
@@ -1499,7 +1499,7 @@ xc:
         Dim alxc, larg, altz As Integer
         Dim AreaRet As Rectangle
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim diax, diay As Integer
         Dim righe() As String = {"A", "B", "C", "D"}
         Dim colonne() As String = {"1", "2", "3", "4", "5"}
@@ -1550,7 +1550,7 @@ xc:
         ys = ys - 50
         For j = 0 To 6
             qq = CInt(Rnd() * 9)
-            f1 = New Bitmap("files\images\varie\" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
             ' disegno
             Dim yi As Integer = xs + 50
             diax = CInt(Rnd() * 3)
@@ -1574,7 +1574,7 @@ xc:
         Dim layout As New RectangleF
         Dim yt, altz, maxrang As Integer
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim colorint, larg, aaltrg As Integer
         Dim ypar As Integer
         Dim colore As System.Drawing.Color
@@ -1619,7 +1619,7 @@ xc:
                 qq = CInt(Rnd() * 14)
             Loop While ImmagineList(qq)
             ImmagineList(qq) = True
-            f1 = New Bitmap("files\images\varie\" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
             g.DrawString(stringa, MyFont, Brushes.Blue, ys, ypar)
             g.DrawImage(f1, 110, ypar - 10)
 
@@ -1649,7 +1649,7 @@ xc:
         Dim layout As New RectangleF
         Dim altz, maxrang As Integer
         Dim f1 As Bitmap
-        Dim f As New Bitmap("files\images\varie\0.png")
+        Dim f As New Bitmap("files/images/varie/0.png")
         Dim larg, aaltrg, nummax, zz1 As Integer
         Dim ypar As Integer
         Dim av As Abacus.Abaco
@@ -1697,7 +1697,7 @@ xc:
             maxrang = nummax
             For zz1 = 1 To nummax
                 qq = CInt(Rnd() * 14)
-                f1 = New Bitmap("files\images\varie\" & CStr(qq) & ".png")
+                f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
                 g.DrawImage(f1, zz1 * yz, ypar)
             Next   ' zz1
             Do
@@ -1744,7 +1744,7 @@ xc:
         ' Definisco l'area della pagina dove scrivere il testo
         layout = New RectangleF(ys, yjc, larg, altz)
 
-        f = New Bitmap("files\images\cani\" & "0.png")
+        f = New Bitmap("files/images/cani/" & "0.png")
         yaltz = altz \ 7
         xlarg = larg \ 10
         stringa = "INSERISCI IL SEGNO magggiore(>) O minore(<) O uguale(=) TRA I DUE QUADRATI"
@@ -1878,7 +1878,7 @@ xc:
         ' Definisco l'area della pagina dove scrivere il testo
         layout = New RectangleF(ys, yjc, larg, altz)
 
-        f = New Bitmap("files\images\cani\" & "0.png")
+        f = New Bitmap("files/images/cani/" & "0.png")
         yaltz = altz \ 7
         xlarg = larg \ 10
         stringa = "Quanti di più? Colora un pallino per ciascun elemento in più."

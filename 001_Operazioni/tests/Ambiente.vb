@@ -1,4 +1,6 @@
+Imports System.Drawing.Printing
 Imports System.IO
+Imports System.Reflection
 
 ''' <summary>
 ''' Each test runs in a new working directory that holds a files/ folder, as the program runs from
@@ -64,5 +66,58 @@ Public Class Ambiente
             orologio.Dispose()
         End Try
         Return aperta
+    End Function
+
+    ''' <summary>
+    ''' Presses the toolbar button at indice, as a click on it does.
+    ''' </summary>
+    Public Shared Sub Premi(ByVal barra As ToolBar, ByVal indice As Integer)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(barra, {New ToolBarButtonClickEventArgs(barra.Buttons(indice))})
+    End Sub
+
+    ''' <summary>
+    ''' The form's own PrintDocument of that name, such as Item_1.
+    ''' </summary>
+    Public Shared Function Documento(ByVal f As Form, ByVal nome As String) As PrintDocument
+        Return CType(f.GetType().GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), PrintDocument)
+    End Function
+
+    ''' <summary>
+    ''' Renders the document as the print preview does and returns its pages.
+    ''' </summary>
+    Public Shared Function Pagine(ByVal documento As PrintDocument) As List(Of Bitmap)
+        Dim anteprima As New PreviewPrintController()
+        documento.PrintController = anteprima
+        documento.Print()
+        Dim risultato As New List(Of Bitmap)
+        For Each pagina As PreviewPageInfo In anteprima.GetPreviewPageInfo()
+            risultato.Add(New Bitmap(pagina.Image))
+        Next
+        Return risultato
+    End Function
+
+    ''' <summary>
+    ''' How many pixels of the picture have exactly that colour.
+    ''' </summary>
+    Public Shared Function Conta(ByVal immagine As Bitmap, ByVal colore As Color) As Integer
+        Dim n As Integer = 0
+        For x As Integer = 0 To immagine.Width - 1
+            For y As Integer = 0 To immagine.Height - 1
+                If immagine.GetPixel(x, y).ToArgb() = colore.ToArgb() Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    ''' <summary>
+    ''' What the screen shows of a control.
+    ''' </summary>
+    Public Shared Function Schermo(ByVal controllo As Control) As Bitmap
+        Dim area As Rectangle = controllo.RectangleToScreen(controllo.ClientRectangle)
+        Dim immagine As New Bitmap(area.Width, area.Height)
+        Using g As Graphics = Graphics.FromImage(immagine)
+            g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+        End Using
+        Return immagine
     End Function
 End Class
