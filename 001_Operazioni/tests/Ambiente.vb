@@ -4,7 +4,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Each test runs in a new working directory that holds a files/ folder, as the program runs from
-''' its own folder. With pictures, files/images is copied there from the program's folder.
+''' its own folder, with the pictures of the program's own files/ folder.
 ''' </summary>
 Public Class Ambiente
     Implements IDisposable
@@ -12,16 +12,14 @@ Public Class Ambiente
     Private ReadOnly vecchia As String = Directory.GetCurrentDirectory()
     Public ReadOnly Cartella As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
-    Public Sub New(Optional ByVal immagini As Boolean = False)
+    Public Sub New()
         Directory.CreateDirectory(Path.Combine(Cartella, "files"))
-        If immagini Then
-            Dim origine As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../files/images"))
-            For Each file As String In Directory.GetFiles(origine, "*.png", SearchOption.AllDirectories)
-                Dim meta As String = Path.Combine(Cartella, "files/images", file.Substring(origine.Length + 1))
-                Directory.CreateDirectory(Path.GetDirectoryName(meta))
-                IO.File.Copy(file, meta)
-            Next
-        End If
+        Dim origine As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../files"))
+        For Each file As String In Directory.GetFiles(origine, "*.png", SearchOption.AllDirectories)
+            Dim meta As String = Path.Combine(Cartella, "files", file.Substring(origine.Length + 1))
+            Directory.CreateDirectory(Path.GetDirectoryName(meta))
+            IO.File.Copy(file, meta)
+        Next
         Directory.SetCurrentDirectory(Cartella)
     End Sub
 
@@ -29,6 +27,16 @@ Public Class Ambiente
         Directory.SetCurrentDirectory(vecchia)
         Directory.Delete(Cartella, True)
     End Sub
+
+    ''' <summary>
+    ''' The main window, shown as at the start.
+    ''' </summary>
+    Public Shared Function Avvia() As DataForm1
+        Dim f As New DataForm1()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
 
     ''' <summary>
     ''' Saves pupils through the program's own DataSet and adapter.
@@ -110,14 +118,22 @@ Public Class Ambiente
     End Function
 
     ''' <summary>
-    ''' What the screen shows of a control.
+    ''' What the screen shows of a control, as far as it lies on the screen.
     ''' </summary>
     Public Shared Function Schermo(ByVal controllo As Control) As Bitmap
         Dim area As Rectangle = controllo.RectangleToScreen(controllo.ClientRectangle)
+        area.Intersect(Screen.PrimaryScreen.Bounds)
         Dim immagine As New Bitmap(area.Width, area.Height)
         Using g As Graphics = Graphics.FromImage(immagine)
             g.CopyFromScreen(area.Location, Point.Empty, area.Size)
         End Using
         Return immagine
     End Function
+
+    ''' <summary>
+    ''' Clicks the button of that name on the form.
+    ''' </summary>
+    Public Shared Sub Clicca(ByVal f As Form, ByVal nome As String)
+        CType(f.Controls.Find(nome, True)(0), Button).PerformClick()
+    End Sub
 End Class

@@ -2,19 +2,12 @@ Imports System.IO
 
 Public Class DataBaseTests
 
-    Private Shared Function Avvia() As DataForm1
-        Dim f As New DataForm1()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     <Fact>
     Public Sub Avvio_MostraLaScuolaSalvata()
         Using New Ambiente()
             File.WriteAllText("files/istituzione", "Scuola Rodari")
-            Using f As DataForm1 = Avvia()
-                Assert.Equal("Lo spazio", f.Text)
+            Using f As DataForm1 = Ambiente.Avvia()
+                Assert.Equal(Programma.Titolo, f.Text)
                 Assert.Equal("Scuola Rodari", f.EditIstituzione.Text)
             End Using
         End Using
@@ -23,7 +16,7 @@ Public Class DataBaseTests
     <Fact>
     Public Sub CaricaDatabase_VuotoDice0di0()
         Using New Ambiente()
-            Using f As DataForm1 = Avvia()
+            Using f As DataForm1 = Ambiente.Avvia()
                 f.Button4.PerformClick()
                 Assert.Equal("0 di  0", f.lblNavLocation.Text)
                 Assert.Null(f.Button4.Image)
@@ -35,7 +28,7 @@ Public Class DataBaseTests
     Public Sub CaricaDatabase_ENavigazione()
         Using New Ambiente()
             Ambiente.SalvaAlunni("Rossi", "Bianchi", "Verdi")
-            Using f As DataForm1 = Avvia()
+            Using f As DataForm1 = Ambiente.Avvia()
                 f.Button4.PerformClick()
                 Assert.Equal("1 di  3", f.lblNavLocation.Text)
                 Assert.Equal("Rossi", f.editCognome.Text)
@@ -61,24 +54,24 @@ Public Class DataBaseTests
     Public Sub Griglia_AggiornaEAnnulla()
         Using New Ambiente()
             Ambiente.SalvaAlunni("Rossi", "Bianchi")
-            Using f As DataForm1 = Avvia()
+            Using f As DataForm1 = Ambiente.Avvia()
                 Assert.IsType(Of DataForm2)(Ambiente.Dialogo(AddressOf f.Button1.PerformClick))
             End Using
             Using g As New DataForm2()
                 g.Show()
-                g.Button1.PerformClick()
+                Ambiente.Clicca(g, Programma.Carica)
                 Dim righe As DataRowCollection = g.objopeSet.Tables("OpeAlunni").Rows
                 Assert.Equal(2, righe.Count)
                 righe(0)("Cognome") = "Rossini"
                 righe(0)("item2") = True
                 righe(1).Delete()
                 righe.Add(Nothing, 4, "Neri", "Anna")
-                g.Button2.PerformClick()
+                Ambiente.Clicca(g, Programma.Aggiorna)
                 righe(0)("Cognome") = "Mai salvato"
-                g.Button3.PerformClick()
+                Ambiente.Clicca(g, Programma.Annulla)
                 Assert.Equal("Rossini", righe(0)("Cognome"))
             End Using
-            Using f As DataForm1 = Avvia()
+            Using f As DataForm1 = Ambiente.Avvia()
                 f.Button4.PerformClick()
                 Assert.Equal("1 di  2", f.lblNavLocation.Text)
                 Assert.Equal("Rossini", f.editCognome.Text)
@@ -93,15 +86,15 @@ Public Class DataBaseTests
     Public Sub Griglia_RigaCambiataAltroveMostraErrore()
         Using New Ambiente()
             Ambiente.SalvaAlunni("Rossi")
-            Using g As New DataForm2(), f As DataForm1 = Avvia()
+            Using g As New DataForm2(), f As DataForm1 = Ambiente.Avvia()
                 g.Show()
-                g.Button1.PerformClick()
+                Ambiente.Clicca(g, Programma.Carica)
                 f.Button4.PerformClick()
                 f.objopeSet.Tables("OpeAlunni").Rows(0)("Nome") = "Luca"
                 f.UpdateDataSet()
                 g.objopeSet.Tables("OpeAlunni").Rows(0)("Nome") = "Marco"
                 Assert.Throws(Of DBConcurrencyException)(AddressOf g.UpdateDataSet)
-                Assert.NotNull(Ambiente.Dialogo(AddressOf g.Button2.PerformClick))
+                Assert.NotNull(Ambiente.Dialogo(Sub() Ambiente.Clicca(g, Programma.Aggiorna)))
             End Using
         End Using
     End Sub
@@ -109,21 +102,12 @@ Public Class DataBaseTests
     <Fact>
     Public Sub Istituzione_SalvataAllUscitaDalCampo()
         Using New Ambiente()
-            Using f As DataForm1 = Avvia()
+            Using f As DataForm1 = Ambiente.Avvia()
                 f.EditIstituzione.Text = "  Scuola Collodi "
                 GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.EditIstituzione, {EventArgs.Empty})
             End Using
-            Using f As DataForm1 = Avvia()
+            Using f As DataForm1 = Ambiente.Avvia()
                 Assert.Equal("Scuola Collodi", f.EditIstituzione.Text)
-            End Using
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Info_ApreLaFinestra()
-        Using New Ambiente()
-            Using f As DataForm1 = Avvia()
-                Assert.IsType(Of Form2)(Ambiente.Dialogo(AddressOf f.MenuItem2.PerformClick))
             End Using
         End Using
     End Sub

@@ -4,9 +4,7 @@ Imports System.IO
 Public Class SchedeTests
 
     Private Shared Function Avvia(ByVal item As Integer) As DataForm1
-        Dim f As New DataForm1()
-        f.Show()
-        Application.DoEvents()
+        Dim f As DataForm1 = Ambiente.Avvia()
         CType(f.GroupBox3.Controls("RadioButton" & item), RadioButton).PerformClick()
         Return f
     End Function
@@ -15,7 +13,7 @@ Public Class SchedeTests
     <InlineData(1)>
     <InlineData(2)>
     Public Sub GeneraScheda_DisegnaNelRiquadro(ByVal item As Integer)
-        Using New Ambiente(True)
+        Using New Ambiente()
             Using f As DataForm1 = Avvia(item)
                 Ambiente.Premi(f.ToolBar1, 1)
                 Dim schermo As Bitmap = Ambiente.Schermo(f.RTB)
@@ -29,7 +27,7 @@ Public Class SchedeTests
     <InlineData(1)>
     <InlineData(2)>
     Public Sub Anteprima_MostraLaSchedaScelta(ByVal item As Integer)
-        Using New Ambiente(True)
+        Using New Ambiente()
             Using f As DataForm1 = Avvia(item)
                 Dim anteprima As Form = Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 2))
                 Dim documento As PrintDocument = Ambiente.Documento(f, "Item_" & item)
@@ -49,7 +47,7 @@ Public Class SchedeTests
         Dim cartella As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Directory.CreateDirectory(cartella)
         Dim prima As Integer = Directory.GetFiles(cartella, "*.pdf").Length
-        Using New Ambiente(True)
+        Using New Ambiente()
             Using f As DataForm1 = Avvia(1)
                 Assert.NotNull(Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 3)))
                 Dim documento As PrintDocument = Ambiente.Documento(f, "Item_1")

@@ -1365,7 +1365,7 @@ Public Class DataForm1
 		' it, every later relative path would point inside the image folder.
 		ChDir("..\..\..")
 		RTB.Width = Me.Width - (GroupBox2.Width + GroupBox2.Left + 22)
-		Dim nome As String = "files\istituzione"
+		Dim nome As String = "files/istituzione"
 		If System.IO.File.Exists(nome) Then
 			' LOF gives the file length in bytes, and the whole file is read in one piece. File
 			' number 1 is also used when saving; both places close it before returning.
@@ -1423,7 +1423,7 @@ Public Class DataForm1
 	''' </summary>
 	Private Sub EditIstituzione_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditIstituzione.Leave
 
-		Dim nome As String = "files\istituzione"
+		Dim nome As String = "files/istituzione"
 		Dim stringa As String = Me.EditIstituzione.Text.Trim
 		stringa = String.Intern(stringa)
 		FileOpen(1, nome, OpenMode.Output)
