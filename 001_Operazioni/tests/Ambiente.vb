@@ -29,10 +29,12 @@ Public Class Ambiente
     End Sub
 
     ''' <summary>
-    ''' The main window, shown as at the start.
+    ''' The main window, shown as at the start, in the screen's corner.
     ''' </summary>
     Public Shared Function Avvia() As DataForm1
         Dim f As New DataForm1()
+        f.StartPosition = FormStartPosition.Manual
+        f.Location = Point.Empty
         f.Show()
         Application.DoEvents()
         Return f

@@ -198,7 +198,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\varie\0.png")
+		Dim biglia As New Bitmap("files/images/varie/0.png")
 
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		' The page is cut into six bands of hpag \ 6 and row w starts at w * hbase + 20, so band 0
@@ -228,7 +228,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			e.Graphics.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			e.Graphics.DrawImage(immge, 270, j2 - 30)
 			' Rnd is in [0, 1), so Rnd() * 9 stays under 9, and CInt rounds halves to even. num is
@@ -263,7 +263,7 @@ Public Class DataForm1
 		y = ps1.Margins.Top
 		Dim right As Integer = ps1.Margins.Right
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\varie\0.png")
+		Dim biglia As New Bitmap("files/images/varie/0.png")
 		' Seven bands here, and rows start at w * hbase + 50 to leave room for the two-line
 		' instruction. With hpag 969, hbase is 138 and rows start at 188 up to 878.
 		hbase = hpag \ 7 : casotto = wpag \ 10
@@ -295,7 +295,7 @@ Public Class DataForm1
 				' Any picture from 0 to range - 1 can be chosen, and repeats within a row are
 				' allowed.
 				foto1 = CInt(Rnd() * (range - 1))
-				image_foto_1 = New Bitmap("files\images\varie\" & foto1 & ".png")
+				image_foto_1 = New Bitmap("files/images/varie/" & foto1 & ".png")
 				' CInt(Rnd() * 1) is 0 when Rnd is at most 0.5, because 0.5 rounds to even 0, and
 				' 1 otherwise. So about half the pictures are mirrored.
 				rot = CInt(Rnd() * 1)
@@ -306,7 +306,7 @@ Public Class DataForm1
 			Next
 			For j = 1 To num2
 				foto2 = CInt(Rnd() * (range - 1))
-				image_foto_2 = New Bitmap("files\images\varie\" & foto2 & ".png")
+				image_foto_2 = New Bitmap("files/images/varie/" & foto2 & ".png")
 				rot = CInt(Rnd() * 1)
 				Dim rotation As RotateFlipType
 				If rot = 0 Then rotation = RotateFlipType.RotateNoneFlipX Else rotation = RotateFlipType.RotateNoneFlipNone
@@ -334,7 +334,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\cani\0.png")
+		Dim cane As New Bitmap("files/images/cani/0.png")
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		base = 3 : livelli = 7
@@ -356,7 +356,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			e.Graphics.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			e.Graphics.DrawImage(immge, 270, j2 - 30)
 			Dim num As Integer = CInt(Rnd() * 9)
@@ -387,7 +387,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\varie\0.png")
+		Dim biglia As New Bitmap("files/images/varie/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7
@@ -408,7 +408,7 @@ Public Class DataForm1
 			temp(num1) = 1
 			For j = 1 To num1
 				Dim foto1 As Integer = CInt(Rnd() * (range - 1))
-				Dim image_foto As New Bitmap("files\images\varie\" & foto1 & ".png")
+				Dim image_foto As New Bitmap("files/images/varie/" & foto1 & ".png")
 				Dim rot As Integer = CInt(Rnd() * 1)
 				Dim rotation As RotateFlipType
 				If rot = 0 Then rotation = RotateFlipType.RotateNoneFlipX Else rotation = RotateFlipType.RotateNoneFlipNone
@@ -437,7 +437,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\varie\0.png")
+		Dim cane As New Bitmap("files/images/varie/0.png")
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		livelli = 7
@@ -458,7 +458,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			e.Graphics.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			Dim num As Integer = CInt(Rnd() * 9)
 			Dim regular_color As Color = Color.FromName(ColorEng(num))
@@ -488,7 +488,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim img_biglia As New Bitmap("files\images\varie\0.png")
+		Dim img_biglia As New Bitmap("files/images/varie/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7
@@ -551,7 +551,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\cani\0.png")
+		Dim cane As New Bitmap("files/images/cani/0.png")
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7
@@ -572,7 +572,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			e.Graphics.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			Dim num As Integer = CInt(Rnd() * 9)
 			Dim regular_color As Color = Color.FromName(ColorEng(num))
@@ -609,7 +609,7 @@ Public Class DataForm1
 		Dim dy As Integer = ps1.Margins.Top
 
 		Dim area_pag As New RectangleF(dx, dy, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\varie\0.png")
+		Dim biglia As New Bitmap("files/images/varie/0.png")
 		' Bands here are 10 shorter than hpag \ 6. With hpag 969, hbase is 151.
 		hbase = hpag \ 6 - 10 : casotto = wpag \ 10
 
@@ -669,7 +669,7 @@ Public Class DataForm1
 		Dim dy As Integer = ps1.Margins.Top
 
 		Dim area_pag As New RectangleF(dx, dy, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\cani\0.png")
+		Dim biglia As New Bitmap("files/images/cani/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
@@ -707,7 +707,7 @@ Public Class DataForm1
 		Dim dy As Integer = ps1.Margins.Top
 
 		Dim area_pag As New RectangleF(dx, dy, wpag, hpag)
-		Dim img_biglia As New Bitmap("files\images\cani\0.png")
+		Dim img_biglia As New Bitmap("files/images/cani/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
@@ -775,7 +775,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\cani\0.png")
+		Dim cane As New Bitmap("files/images/cani/0.png")
 
 		base = 5 : livelli = 7
 		hbase = hpag \ 6 : casotto = wpag \ 10
@@ -792,7 +792,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			d.DrawString(consegna, MyFont, Brushes.Blue, x, j2)
 			d.DrawImage(immge, 170, j2 - 10)
 			Dim num As Integer = CInt(Rnd() * 9)
@@ -823,7 +823,7 @@ Public Class DataForm1
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
 		base = 5
-		Dim biglia As New Bitmap("files\images\cani\0.png")
+		Dim biglia As New Bitmap("files/images/cani/0.png")
 
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
@@ -848,7 +848,7 @@ Public Class DataForm1
 			temp(num1 + num2) = 1
 			For j = 1 To num1
 				foto1 = CInt(Rnd() * (range - 1))
-				image_foto_1 = New Bitmap("files\images\varie\" & foto1 & ".png")
+				image_foto_1 = New Bitmap("files/images/varie/" & foto1 & ".png")
 				rot = CInt(Rnd() * 1)
 				Dim rotation As RotateFlipType
 				If rot = 0 Then rotation = RotateFlipType.RotateNoneFlipX Else rotation = RotateFlipType.RotateNoneFlipNone
@@ -857,7 +857,7 @@ Public Class DataForm1
 			Next
 			For j = 1 To num2
 				foto2 = CInt(Rnd() * (range - 1))
-				image_foto_2 = New Bitmap("files\images\varie\" & foto2 & ".png")
+				image_foto_2 = New Bitmap("files/images/varie/" & foto2 & ".png")
 				rot = CInt(Rnd() * 1)
 				Dim rotation As RotateFlipType
 				If rot = 0 Then rotation = RotateFlipType.RotateNoneFlipX Else rotation = RotateFlipType.RotateNoneFlipNone
@@ -885,7 +885,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\cani\0.png")
+		Dim cane As New Bitmap("files/images/cani/0.png")
 
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		livelli = 7
@@ -906,7 +906,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			d.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			d.DrawImage(immge, 170, j2 - 30)
 			Dim num As Integer = CInt(Rnd() * 9)
@@ -937,7 +937,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\varie\0.png")
+		Dim biglia As New Bitmap("files/images/varie/0.png")
 
 		hbase = hpag \ 7 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
@@ -958,7 +958,7 @@ Public Class DataForm1
 			temp(num1) = 1
 			For j = 1 To num1
 				Dim foto1 As Integer = CInt(Rnd() * (range - 1))
-				Dim image_foto As New Bitmap("files\images\varie\" & foto1 & ".png")
+				Dim image_foto As New Bitmap("files/images/varie/" & foto1 & ".png")
 				Dim rot As Integer = CInt(Rnd() * 1)
 				Dim rotation As RotateFlipType
 				If rot = 0 Then rotation = RotateFlipType.RotateNoneFlipX Else rotation = RotateFlipType.RotateNoneFlipNone
@@ -988,7 +988,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\cani\0.png")
+		Dim cane As New Bitmap("files/images/cani/0.png")
 
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		livelli = 7
@@ -1009,7 +1009,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			d.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			Dim num As Integer = CInt(Rnd() * 9)
 			Dim regular_color As Color = Color.FromName(ColorEng(num))
@@ -1043,7 +1043,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim img_biglia As New Bitmap("files\images\varie\0.png")
+		Dim img_biglia As New Bitmap("files/images/varie/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7
@@ -1107,7 +1107,7 @@ Public Class DataForm1
 		x = ps1.Margins.Left
 		y = ps1.Margins.Top
 		Dim area_pag As New RectangleF(x, y, wpag, hpag)
-		Dim cane As New Bitmap("files\images\cani\0.png")
+		Dim cane As New Bitmap("files/images/cani/0.png")
 
 		hbase = hpag \ 6 : casotto = wpag \ 10
 		livelli = 7
@@ -1128,7 +1128,7 @@ Public Class DataForm1
 				j1 = Rmnd(1, range, temp)
 			Loop Until temp(j1)
 			temp(j1) = True
-			Dim immge As New Bitmap("files\images\varie\" & j1 & ".png")
+			Dim immge As New Bitmap("files/images/varie/" & j1 & ".png")
 			d.DrawString(consegna, MyFont, Brushes.Blue, x, j2 - 20)
 			Dim num As Integer = CInt(Rnd() * 9)
 			Dim regular_color As Color = Color.FromName(ColorEng(num))
@@ -1170,7 +1170,7 @@ Public Class DataForm1
 
 		d.Clear(Color.White)
 
-		Dim biglia As New Bitmap("files\images\varie\0.png")
+		Dim biglia As New Bitmap("files/images/varie/0.png")
 		hbase = hpag \ 6 - 10 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7
@@ -1230,7 +1230,7 @@ Public Class DataForm1
 		Dim dy As Integer = 10
 
 		Dim area_pag As New RectangleF(dx, dy, wpag, hpag)
-		Dim biglia As New Bitmap("files\images\cani\0.png")
+		Dim biglia As New Bitmap("files/images/cani/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7
@@ -1273,7 +1273,7 @@ Public Class DataForm1
 		Dim dy As Integer = 10
 
 		Dim area_pag As New RectangleF(dx, dy, wpag, hpag)
-		Dim img_biglia As New Bitmap("files\images\cani\0.png")
+		Dim img_biglia As New Bitmap("files/images/cani/0.png")
 		hbase = hpag \ 7 : casotto = wpag \ 10
 		Dim sf As New StringFormat(StringFormatFlags.LineLimit)
 		livelli = 7

@@ -19,8 +19,8 @@ Public Class Abaco
         p = New Pen(Color.Black)
         ' The images are looked up from the current working directory, which may differ from the
         ' program's folder.
-        Rhand = New Bitmap(System.Environment.CurrentDirectory + ".\files\images\RHand.png")
-        LHand = New Bitmap(System.Environment.CurrentDirectory + ".\files\images\LHand.png")
+        Rhand = New Bitmap(System.Environment.CurrentDirectory + "/files/images/RHand.png")
+        LHand = New Bitmap(System.Environment.CurrentDirectory + "/files/images/LHand.png")
 
         LBlack = New Rectangle(x, y + 5, 40, 45)
         Rblack = New Rectangle(x + 60, y + 5, 26, 45)
