@@ -41,6 +41,28 @@ Public Class Ambiente
     End Function
 
     ''' <summary>
+    ''' The main window with the sheet chosen by the Items button of that number.
+    ''' </summary>
+    Public Shared Function Avvia(ByVal item As Integer) As DataForm1
+        Dim f As DataForm1 = Avvia()
+        CType(f.GroupBox3.Controls("RadioButton" & item), RadioButton).PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Presses Anteprima di stampa, checks that the preview shows the chosen sheet's document, and
+    ''' returns that sheet's one page.
+    ''' </summary>
+    Public Shared Function Anteprima(ByVal f As DataForm1, ByVal item As Integer) As Bitmap
+        Dim finestra As Form = Dialogo(Sub() Premi(f.ToolBar1, 2))
+        Dim scheda As PrintDocument = Documento(f, "Item_" & item)
+        Assert.Same(scheda, CType(finestra, PrintPreviewDialog).Document)
+        Dim fogli As List(Of Bitmap) = Pagine(scheda)
+        Assert.Equal(1, fogli.Count)
+        Return fogli(0)
+    End Function
+
+    ''' <summary>
     ''' Saves pupils through the program's own DataSet and adapter.
     ''' </summary>
     Public Shared Sub SalvaAlunni(ByVal ParamArray cognomi() As String)

@@ -1,4 +1,3 @@
-Imports System.Drawing.Printing
 Imports Operazioni.Abacus
 
 Public Class SchedeTests
@@ -13,12 +12,6 @@ Public Class SchedeTests
         {7, {Color.Brown, Color.LightYellow}}, {8, {Color.Brown, Color.LightYellow}},
         {9, {Color.BurlyWood}}, {10, {Color.BurlyWood}}}
 
-    Private Shared Function Avvia(ByVal item As Integer) As DataForm1
-        Dim f As DataForm1 = Ambiente.Avvia()
-        CType(f.GroupBox3.Controls("RadioButton" & item), RadioButton).PerformClick()
-        Return f
-    End Function
-
     Private Shared Sub Mostra(ByVal immagine As Bitmap, ByVal item As Integer)
         Assert.True(Ambiente.Conta(immagine, Color.Red) > 0, "intestazione")
         For Each colore As Color In Segni(item)
@@ -31,7 +24,7 @@ Public Class SchedeTests
     <InlineData(6)> <InlineData(7)> <InlineData(8)> <InlineData(9)> <InlineData(10)>
     Public Sub GeneraScheda_DisegnaNelRiquadro(ByVal item As Integer)
         Using New Ambiente()
-            Using f As DataForm1 = Avvia(item)
+            Using f As DataForm1 = Ambiente.Avvia(item)
                 Ambiente.Premi(f.ToolBar1, 1)
                 Mostra(Ambiente.Schermo(f.RTB), item)
             End Using
@@ -43,13 +36,8 @@ Public Class SchedeTests
     <InlineData(6)> <InlineData(7)> <InlineData(8)> <InlineData(9)> <InlineData(10)>
     Public Sub Anteprima_MostraLaSchedaScelta(ByVal item As Integer)
         Using New Ambiente()
-            Using f As DataForm1 = Avvia(item)
-                Dim anteprima As Form = Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 2))
-                Dim documento As PrintDocument = Ambiente.Documento(f, "Item_" & item)
-                Assert.Same(documento, CType(anteprima, PrintPreviewDialog).Document)
-                Dim pagine As List(Of Bitmap) = Ambiente.Pagine(documento)
-                Assert.Equal(1, pagine.Count)
-                Mostra(pagine(0), item)
+            Using f As DataForm1 = Ambiente.Avvia(item)
+                Mostra(Ambiente.Anteprima(f, item), item)
             End Using
         End Using
     End Sub
