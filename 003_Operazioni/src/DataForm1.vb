@@ -1385,7 +1385,7 @@ Partial Public Class DataForm1
         ' Stretches the text box across the area to the right of GroupBox2, leaving a 22 pixel
         ' margin.
         RTB.Width = Me.Width - (GroupBox2.Width + GroupBox2.Left + 22)
-        Dim flusso As String = "files\istituzione"
+        Dim flusso As String = "files/istituzione"
 
         ' The relative path resolves against the working directory. The file is optional, and
         ' without it the field keeps its designer text.
@@ -1421,7 +1421,7 @@ Partial Public Class DataForm1
     ' When the free text is edited, update the file
     Private Sub EditIstituzione_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditIstituzione.Leave
 
-        Dim flusso As String = "files\istituzione"
+        Dim flusso As String = "files/istituzione"
         Dim testo As String = EditIstituzione.Text
         testo = testo.Trim
         testo = String.Intern(testo)
