@@ -759,7 +759,11 @@ Public Class DataForm1
                     End If
                     ' The preview dialog renders its pages by calling the matching PrintPage
                     ' handler, which produces new random content.
+                    ' Under Mono the preview leaves its own print controller on the document, and a later
+                    ' Stampa would only render another preview, so the document gets its own one back.
+                    Dim controllo As PrintController = printPreviewDialog1.Document.PrintController
                     printPreviewDialog1.ShowDialog()
+                    printPreviewDialog1.Document.PrintController = controllo
                 Catch exc As Exception
                     MessageBox.Show("An error occurred while trying to load the document for " + _
                         "Print Preview. Make sure you currently have access to a printer. A printer " + _

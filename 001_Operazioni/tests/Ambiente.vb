@@ -75,9 +75,10 @@ Public Class Ambiente
     End Sub
 
     ''' <summary>
-    ''' Runs azione and closes the first modal window it opens, which it returns (Nothing if none).
+    ''' Runs azione and closes the first modal window it opens, with risposta as its result, and returns
+    ''' that window (Nothing if none).
     ''' </summary>
-    Public Shared Function Dialogo(ByVal azione As Action) As Form
+    Public Shared Function Dialogo(ByVal azione As Action, Optional ByVal risposta As DialogResult = DialogResult.Cancel) As Form
         Dim aperta As Form = Nothing
         Dim orologio As New Timer()
         orologio.Interval = 300
@@ -85,7 +86,7 @@ Public Class Ambiente
                                       For Each f As Form In Application.OpenForms
                                           If f.Modal AndAlso aperta Is Nothing Then
                                               aperta = f
-                                              f.Close()
+                                              f.DialogResult = risposta
                                               Exit For
                                           End If
                                       Next
@@ -119,8 +120,10 @@ Public Class Ambiente
     ''' </summary>
     Public Shared Function Pagine(ByVal documento As PrintDocument) As List(Of Bitmap)
         Dim anteprima As New PreviewPrintController()
+        Dim controllo As PrintController = documento.PrintController
         documento.PrintController = anteprima
         documento.Print()
+        documento.PrintController = controllo
         Dim risultato As New List(Of Bitmap)
         For Each pagina As PreviewPageInfo In anteprima.GetPreviewPageInfo()
             risultato.Add(New Bitmap(pagina.Image))
@@ -160,4 +163,20 @@ Public Class Ambiente
     Public Shared Sub Clicca(ByVal f As Form, ByVal nome As String)
         CType(f.Controls.Find(nome, True)(0), Button).PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Runs azione and waits, a minute at most, until the PDF printer has written a new file to
+    ''' ~/PDF. Returns how many new files there are.
+    ''' </summary>
+    Public Shared Function NuoviPdf(ByVal azione As Action) As Integer
+        Dim cartella As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Directory.CreateDirectory(cartella)
+        Dim prima As Integer = Directory.GetFiles(cartella, "*.pdf").Length
+        azione()
+        Dim attesa As Stopwatch = Stopwatch.StartNew()
+        Do While Directory.GetFiles(cartella, "*.pdf").Length = prima AndAlso attesa.Elapsed.TotalSeconds < 60
+            Threading.Thread.Sleep(500)
+        Loop
+        Return Directory.GetFiles(cartella, "*.pdf").Length - prima
+    End Function
 End Class

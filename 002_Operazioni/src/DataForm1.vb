@@ -1508,7 +1508,11 @@ Public Class DataForm1
 					Else If RadioButton10.Checked = condiz Then pre.Document = Item_10
 					' ShowDialog raises PrintPage, which draws a new random sheet every time the
 					' preview is shown.
+					' Under Mono the preview leaves its own print controller on the document, and a later
+					' Stampa would only render another preview, so the document gets its own one back.
+					Dim controllo As PrintController = pre.Document.PrintController
 					pre.ShowDialog()
+					pre.Document.PrintController = controllo
 
 				Catch ex As Exception
 					MessageBox.Show("An error occurred while trying to load the document for Print Preview. Make sure you currently have access to a printer. A printer must be connected and accessible for Print Preview to work.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -317,10 +317,10 @@ Partial Public Class DataForm1
                 If i = 1 Then RisultStr &= "Risultati delle addizioni " & vbCrLf
 
 
-                ' Only level 6 sums three addends; at every other level c is ignored.
+                ' Levels 6 and 10 sum three addends; at every other level c is ignored.
                 Select Case livello
 
-                    Case 6
+                    Case 6, 10
                         RisultStr &= "(" & i.ToString & ") " & (a + b + c).ToString & "  "
                     Case Else
                         RisultStr &= "(" & i.ToString & ") " & (a + b).ToString & "  "
@@ -520,7 +520,7 @@ Partial Public Class DataForm1
                 Next
                 p = (CInt(Rnd() * a)) / (10 ^ gf(0))
                 s = (CInt(Rnd() * a)) / (10 ^ gf(1))
-                g = (CInt(Rnd() * a)) / (10 ^ gf(1))
+                g = (CInt(Rnd() * a)) / (10 ^ gf(2))
                 'a seconda dell'operazione stampa
         End Select
         risultato(NumP, i, p, s, g, 0)
@@ -1269,7 +1269,11 @@ Partial Public Class DataForm1
                 Try
                     ' Set the document to be previewed.
                     PreviewDlg.Document = pdoc
+                    ' Under Mono the preview leaves its own print controller on the document, and a later
+                    ' Stampa would only render another preview, so the document gets its own one back.
+                    Dim controllo As PrintController = PreviewDlg.Document.PrintController
                     PreviewDlg.ShowDialog()
+                    PreviewDlg.Document.PrintController = controllo
                     ' Marks the current sheet so its answers are included when the answers are
                     ' shown or printed.
                     stampato(NumSchede) = True
@@ -1318,7 +1322,11 @@ Partial Public Class DataForm1
                 Try
                     ' Set the document to be previewed.
                     PreviewDlg.Document = pris
+                    ' Under Mono the preview leaves its own print controller on the document, and a later
+                    ' Stampa would only render another preview, so the document gets its own one back.
+                    Dim controllo As PrintController = PreviewDlg.Document.PrintController
                     PreviewDlg.ShowDialog()
+                    PreviewDlg.Document.PrintController = controllo
                 Catch InvalidPrinterException As Exception
                     MessageBox.Show("An error occurred while trying to load the document for Print Preview. Make sure you currently have access to a printer. A printer must be connected and accessible for Print Preview to work.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
