@@ -1556,11 +1556,11 @@ xc:
             qq = CInt(Rnd() * 9)
             f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
             ' disegno
-            Dim yi As Integer = xs + 50
+            Dim yi As Integer = xs + (30 * j)
             diax = CInt(Rnd() * 3)
             diay = CInt(Rnd() * 4)
             g.DrawString("Disegna" & elementi(qq) & "in  " & righe(diax) & colonne(diay), MyFont, Brushes.Blue, ys, yi + 30)
-            g.DrawImage(f1, ys + (j * 80), yi + 20)
+            g.DrawImage(f1, ys + (j * 80), xs + 240)
 
         Next j
 

@@ -8,10 +8,27 @@ Public Class SchedeTests
     Public Sub GeneraScheda_DisegnaNelRiquadro(ByVal item As Integer)
         Using New Ambiente()
             Using f As DataForm1 = Ambiente.Avvia(item)
+                ' As large as the screen, as the maximized window is, so that the instructions below
+                ' the grid are in view.
+                f.Bounds = Screen.PrimaryScreen.Bounds
+                Application.DoEvents()
                 Ambiente.Premi(f.ToolBar1, 1)
                 Dim schermo As Bitmap = Ambiente.Schermo(f.RTB)
                 Assert.True(Ambiente.Conta(schermo, Color.Blue) > 1000, "griglia")
                 Assert.True(Ambiente.Conta(schermo, Color.Red) > 0, "intestazione")
+                ' Below the grid each of the seven instructions fills a band of rows of its own, apart
+                ' from the next by some rows with no blue.
+                Dim righe As Integer = 0
+                Dim vuote As Integer = 5
+                For y As Integer = 635 To schermo.Height - 1
+                    If Ambiente.Conta(schermo.Clone(New Rectangle(0, y, schermo.Width, 1), schermo.PixelFormat), Color.Blue) > 0 Then
+                        If vuote >= 5 Then righe += 1
+                        vuote = 0
+                    Else
+                        vuote += 1
+                    End If
+                Next
+                Assert.Equal(7, righe)
             End Using
         End Using
     End Sub
