@@ -1180,9 +1180,9 @@ Partial Public Class DataForm1
         ' after the last page, so the next preview or print starts at the top.
         Static curchar As Integer ' Indice del primo carattere della pagina corrente
 
-        ' MyPage rebuilds MiaStringa from scratch on every page event, with new problems and a new
-        ' sheet number. curchar then indexes into that new text.
-        MyPage(livello)
+        ' A job builds its sheet once, on its first page, with new problems and a new sheet number;
+        ' the further pages go on with the same text from curchar.
+        If curchar = 0 Then MyPage(livello)
 
         Dim charsFitted As Integer
         Dim linesFilled As Integer

@@ -246,6 +246,39 @@ Public Class SchedeTests
     End Sub
 
     <Fact>
+    Public Sub SchedaSuPiuPagine_UnaSolaSchedaConLeSueRisposte()
+        Using New Ambiente()
+            Using f As DataForm1 = Avvia(6, "Addin,Sottrai,Molti,Divi", 20)
+                ' The text each page draws: from where the page before stopped to where the program's
+                ' own counter stops, or to the end of the text on the last page.
+                Dim campi As FieldInfo() = GetType(DataForm1).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim curchar As FieldInfo = campi.First(Function(c) c.Name.EndsWith("$curchar"))
+                Dim pagine As New List(Of String)
+                Dim inizio As Integer = 0
+                Dim scheda As PrintDocument = Ambiente.Documento(f, "pdoc")
+                AddHandler scheda.PrintPage, Sub(origine, e)
+                                                 Dim testo As String = CStr(GetType(DataForm1).GetField("MiaStringa", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                 Dim fine As Integer = If(e.HasMorePages, CInt(curchar.GetValue(f)), testo.Length)
+                                                 pagine.Add(testo.Substring(inizio, fine - inizio))
+                                                 inizio = If(e.HasMorePages, fine, 0)
+                                             End Sub
+                Assert.True(Ambiente.Pagine(scheda).Count > 1)
+                Dim blocchi = Problemi(String.Concat(pagine))
+                Assert.Equal({"ADDIZIONI", "SOTTRAZIONI", "MOLTIPLICAZIONI", "DIVISIONI"}, blocchi.Keys.ToArray())
+                For Each blocco As List(Of Problema) In blocchi.Values
+                    Assert.Equal(Enumerable.Range(1, 20), blocco.Select(Function(p) p.Numero))
+                Next
+                Dim schede As Integer = CInt(GetType(DataForm1).GetField("NumSchede", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                Dim undo As String() = CType(GetType(DataForm1).GetField("undo", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), String())
+                Dim chiave As Dictionary(Of String, List(Of Match)) = Risposte(undo(schede))
+                For Each p As Problema In Problemi(pagine(0))("ADDIZIONI")
+                    Assert.Equal(p.Operandi.Sum(), CDbl(chiave("addizioni")(p.Numero - 1).Groups(2).Value), 6)
+                Next
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Carattere_SceltoPerTestoECarta()
         Using New Ambiente()
             Using f As DataForm1 = Avvia(1, "Addin")
