@@ -759,9 +759,12 @@ Public Class DataForm1
                     End If
                     ' The preview dialog renders its pages by calling the matching PrintPage
                     ' handler, which produces new random content.
-                    ' Under Mono the preview leaves its own print controller on the document, and a later
-                    ' Stampa would only render another preview, so the document gets its own one back.
+                    ' Under Mono the preview prints through its own controller only when the document
+                    ' has none, or one other than the status dialog that a Stampa leaves, and it leaves
+                    ' its own one behind. So the document goes into the preview with none and gets its
+                    ' own one back after it.
                     Dim controllo As PrintController = printPreviewDialog1.Document.PrintController
+                    printPreviewDialog1.Document.PrintController = Nothing
                     printPreviewDialog1.ShowDialog()
                     printPreviewDialog1.Document.PrintController = controllo
                 Catch exc As Exception

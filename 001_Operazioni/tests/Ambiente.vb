@@ -75,8 +75,13 @@ Public Class Ambiente
     End Sub
 
     ''' <summary>
+    ''' What the screen showed of the last window that Dialogo closed, just before it closed it.
+    ''' </summary>
+    Public Shared Vista As Bitmap
+
+    ''' <summary>
     ''' Runs azione and closes the first modal window it opens, with risposta as its result, and returns
-    ''' that window (Nothing if none).
+    ''' that window (Nothing if none). OK is given by the window's own OK button, as a click on it does.
     ''' </summary>
     Public Shared Function Dialogo(ByVal azione As Action, Optional ByVal risposta As DialogResult = DialogResult.Cancel) As Form
         Dim aperta As Form = Nothing
@@ -86,7 +91,14 @@ Public Class Ambiente
                                       For Each f As Form In Application.OpenForms
                                           If f.Modal AndAlso aperta Is Nothing Then
                                               aperta = f
-                                              f.DialogResult = risposta
+                                              ' Lets the window paint before the screen is read.
+                                              Application.DoEvents()
+                                              Vista = Schermo(f)
+                                              If risposta = DialogResult.OK AndAlso f.AcceptButton IsNot Nothing Then
+                                                  f.AcceptButton.PerformClick()
+                                              Else
+                                                  f.DialogResult = risposta
+                                              End If
                                               Exit For
                                           End If
                                       Next
@@ -166,15 +178,15 @@ Public Class Ambiente
 
     ''' <summary>
     ''' Runs azione and waits, a minute at most, until the PDF printer has written a new file to
-    ''' ~/PDF. Returns how many new files there are.
+    ''' ~/PDF, or for as many seconds as given. Returns how many new files there are.
     ''' </summary>
-    Public Shared Function NuoviPdf(ByVal azione As Action) As Integer
+    Public Shared Function NuoviPdf(ByVal azione As Action, Optional ByVal secondi As Integer = 60) As Integer
         Dim cartella As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Directory.CreateDirectory(cartella)
         Dim prima As Integer = Directory.GetFiles(cartella, "*.pdf").Length
         azione()
         Dim attesa As Stopwatch = Stopwatch.StartNew()
-        Do While Directory.GetFiles(cartella, "*.pdf").Length = prima AndAlso attesa.Elapsed.TotalSeconds < 60
+        Do While Directory.GetFiles(cartella, "*.pdf").Length = prima AndAlso attesa.Elapsed.TotalSeconds < secondi
             Threading.Thread.Sleep(500)
         Loop
         Return Directory.GetFiles(cartella, "*.pdf").Length - prima

@@ -1508,9 +1508,12 @@ Public Class DataForm1
 					Else If RadioButton10.Checked = condiz Then pre.Document = Item_10
 					' ShowDialog raises PrintPage, which draws a new random sheet every time the
 					' preview is shown.
-					' Under Mono the preview leaves its own print controller on the document, and a later
-					' Stampa would only render another preview, so the document gets its own one back.
+					' Under Mono the preview prints through its own controller only when the document
+					' has none, or one other than the status dialog that a Stampa leaves, and it leaves
+					' its own one behind. So the document goes into the preview with none and gets its
+					' own one back after it.
 					Dim controllo As PrintController = pre.Document.PrintController
+					pre.Document.PrintController = Nothing
 					pre.ShowDialog()
 					pre.Document.PrintController = controllo
 

@@ -1269,9 +1269,12 @@ Partial Public Class DataForm1
                 Try
                     ' Set the document to be previewed.
                     PreviewDlg.Document = pdoc
-                    ' Under Mono the preview leaves its own print controller on the document, and a later
-                    ' Stampa would only render another preview, so the document gets its own one back.
+                    ' Under Mono the preview prints through its own controller only when the document
+                    ' has none, or one other than the status dialog that a Stampa leaves, and it leaves
+                    ' its own one behind. So the document goes into the preview with none and gets its
+                    ' own one back after it.
                     Dim controllo As PrintController = PreviewDlg.Document.PrintController
+                    PreviewDlg.Document.PrintController = Nothing
                     PreviewDlg.ShowDialog()
                     PreviewDlg.Document.PrintController = controllo
                     ' Marks the current sheet so its answers are included when the answers are
@@ -1322,9 +1325,12 @@ Partial Public Class DataForm1
                 Try
                     ' Set the document to be previewed.
                     PreviewDlg.Document = pris
-                    ' Under Mono the preview leaves its own print controller on the document, and a later
-                    ' Stampa would only render another preview, so the document gets its own one back.
+                    ' Under Mono the preview prints through its own controller only when the document
+                    ' has none, or one other than the status dialog that a Stampa leaves, and it leaves
+                    ' its own one behind. So the document goes into the preview with none and gets its
+                    ' own one back after it.
                     Dim controllo As PrintController = PreviewDlg.Document.PrintController
+                    PreviewDlg.Document.PrintController = Nothing
                     PreviewDlg.ShowDialog()
                     PreviewDlg.Document.PrintController = controllo
                 Catch InvalidPrinterException As Exception

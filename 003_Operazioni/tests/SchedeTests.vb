@@ -225,6 +225,9 @@ Public Class SchedeTests
                 Ambiente.Premi(f.ToolBar1, 5)
                 Assert.Equal(2, Regex.Matches(f.RTB.Text, "Risultati delle addizioni").Count)
                 Assert.StartsWith("Nome:____", f.RTB.Text.TrimStart())
+                ' After the print the preview shows the sheet's white page, and prints nothing.
+                Assert.Equal(0, Ambiente.NuoviPdf(Sub() Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 2)), 5))
+                Assert.True(Ambiente.Conta(Ambiente.Vista, Color.White) > 5000, "pagina")
             End Using
         End Using
     End Sub
@@ -241,6 +244,8 @@ Public Class SchedeTests
                 Assert.Same(risultati, CType(anteprima, PrintPreviewDialog).Document)
                 Assert.True(Ambiente.Pagine(risultati).Count > 1)
                 Assert.Equal(1, Ambiente.NuoviPdf(Sub() Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 7), DialogResult.OK)))
+                Assert.Equal(0, Ambiente.NuoviPdf(Sub() Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 6)), 5))
+                Assert.True(Ambiente.Conta(Ambiente.Vista, Color.White) > 5000, "pagina")
             End Using
         End Using
     End Sub
