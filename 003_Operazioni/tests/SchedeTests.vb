@@ -256,8 +256,7 @@ Public Class SchedeTests
             Using f As DataForm1 = Avvia(6, "Addin,Sottrai,Molti,Divi", 20)
                 ' The text each page draws: from where the page before stopped to where the program's
                 ' own counter stops, or to the end of the text on the last page.
-                Dim campi As FieldInfo() = GetType(DataForm1).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
-                Dim curchar As FieldInfo = campi.First(Function(c) c.Name.EndsWith("$curchar"))
+                Dim curchar As FieldInfo = GetType(DataForm1).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(c) c.Name.EndsWith("$curchar"))
                 Dim pagine As New List(Of String)
                 Dim inizio As Integer = 0
                 Dim scheda As PrintDocument = Ambiente.Documento(f, "pdoc")
