@@ -192,7 +192,8 @@ Public Class DataForm1
 
     Public Sub FillDataSet(ByVal dataSet As opeSet)
         ' Constraints are off so rows can load in any order. Turning them back on checks the whole
-        ' set and throws ConstraintException from Finally if any row breaks them.
+        ' set and throws ConstraintException from Finally if any row breaks them, after the
+        ' connection is closed.
         dataSet.EnforceConstraints = False
         Try
             Me.OleDbConnection1.Open()
@@ -200,8 +201,8 @@ Public Class DataForm1
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataSet.EnforceConstraints = True
             Me.OleDbConnection1.Close()
+            dataSet.EnforceConstraints = True
         End Try
     End Sub
     ' Restituisce risultato operazioni all'apposita stringa
@@ -216,7 +217,7 @@ Public Class DataForm1
                     RisultStr = RisultStr + "Risultati delle addizioni " & vbCrLf
                 End If
                 Select Case livello
-                    Case 5
+                    Case 6, 10
                         RisultStr = RisultStr & "(" & i.ToString & ") " & (a + b + c).ToString & "  "
                     Case Else
                         RisultStr = RisultStr & "(" & i.ToString & ") " & (a + b).ToString & "  "
@@ -377,7 +378,7 @@ Public Class DataForm1
             Next
             xp1 = CInt(Rnd() * a) / 10 ^ pt(0)
             xp2 = CInt(Rnd() * a) / 10 ^ pt(1)
-            op3 = CInt(Rnd() * a) / 10 ^ pt(1)
+            op3 = CInt(Rnd() * a) / 10 ^ pt(2)
         End If
         risultato(NumP, i, xp1, xp2, op3, 0)
 
@@ -1425,6 +1426,7 @@ xc:
 
         Next
         ChDir("..\..\..")
+        g1.Dispose()
     End Sub
     Private Sub V_item_1()
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
@@ -1494,6 +1496,7 @@ xc:
 
         Next z
 
+        g.Dispose()
     End Sub
     Private Sub V_item_2()
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
@@ -1567,6 +1570,7 @@ xc:
 
         Next j
 
+        g.Dispose()
     End Sub
     Private Sub V_item_3()
         Dim format As New StringFormat(StringFormatFlags.LineLimit)
@@ -1639,11 +1643,12 @@ xc:
             colorint = CInt(Rnd() * 9)
             colore = System.Drawing.Color.FromName(ColorEng(colorint))
             av = New Abacus.Abaco
-            av.DaiAbaco(g, colore, colorint, ys, ypar + 110)
+            av.DaiAbaco(g, colore, dia, ys, ypar + 110)
             ' linea di chiusura
             g.DrawLine(Pens.Green, ys, ypar + 120, larg, ypar + 120)
         Next
 
+        g.Dispose()
     End Sub
 
     Private Sub V_item_4()
@@ -1719,6 +1724,7 @@ xc:
         Next
 
 
+        g.Dispose()
     End Sub
     Private Sub V_item_5()
         Dim ys, xlarg, yaltz As Integer
@@ -1853,6 +1859,7 @@ xc:
         Next
         ChDir("..\..\..")
 
+        g.Dispose()
     End Sub
     Private Sub V_item_6()
         Dim g As System.Drawing.Graphics = Me.RTB.CreateGraphics
@@ -1970,6 +1977,7 @@ xc:
 
         Next
         ChDir("..\..\..")
+        g.Dispose()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim x As DataForm2
@@ -2028,7 +2036,8 @@ xc:
         Dim testo As String = EditIstituzione.Text.Trim()
         testo = String.Intern(testo)
         ' Overwrites files\istituzione with the trimmed school name every time the box loses
-        ' focus.
+        ' focus, making the files folder first if it is missing.
+        Directory.CreateDirectory("files")
         FileOpen(1, Nomefile, OpenMode.Output)
         Print(1, testo)
         FileClose(1)

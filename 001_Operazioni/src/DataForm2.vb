@@ -114,9 +114,10 @@ Public Class DataForm2
     End Sub
 
     Private Sub DataForm2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        ' With Panel1 at 56 pixels the grid starts at 91 and is 91 shorter than the form.
+        ' With Panel1 at 56 pixels the grid starts at 91 and is 91 shorter than the form's client
+        ' area.
         grdOpeAlunni.Top = Panel1.Height + 35
-        grdOpeAlunni.Height = Me.Height - (Panel1.Height + 35)
+        grdOpeAlunni.Height = Me.ClientSize.Height - (Panel1.Height + 35)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -43,6 +43,7 @@ Public Class Abaco
             ' base.
             PA.DaiPallino(g, color1, x + 20, y - 10 * (i + 1))
         Next
+        p.Dispose()
     End Sub
 End Class
 End Namespace

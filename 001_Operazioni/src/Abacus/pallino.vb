@@ -31,6 +31,7 @@ Public Class Pallino
         B = brush1
         g.DrawEllipse(System.Drawing.Pens.Black, New Rectangle(x, y, 20, 10))
         g.FillEllipse(B, New Rectangle(x, y, 20, 10))
+        brush1.Dispose()
     End Sub
 End Class
 End Namespace
