@@ -48,6 +48,7 @@ Public Class Byte_4
             g.FillRectangle(pe, x + 202 - 40 * (i + 1), y - 10, 21, 10)
 
         Next
+        bc.Dispose()
     End Sub
 
 End Class

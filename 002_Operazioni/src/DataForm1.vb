@@ -176,9 +176,10 @@ Public Class DataForm1
 			Throw ex
 		Finally
 			' Switching constraints back on checks every loaded row and throws ConstraintException
-			' on a broken key. This runs in Finally, so it also runs after a failed fill.
-			dataSet.EnforceConstraints = True
+			' on a broken key, once the connection is closed. This runs in Finally, so it also runs
+			' after a failed fill.
 			Me.OleDbConnection1.Close()
+			dataSet.EnforceConstraints = True
 		End Try
 	End Sub
 
@@ -805,6 +806,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, regular_color, r, c, base, wpag - 100, j2 + 90)
 			d.DrawLine(Pens.Green, x, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_2()
@@ -868,6 +870,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, Color.White, 4, 4, base, wpag - 100, j2 + 90)
 			d.DrawLine(Pens.Green, x, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_3()
@@ -923,6 +926,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, regular_color, r, c, base, wpag - 140, j2 + 50)
 			d.DrawLine(Pens.Green, x, j2 + 120, wpag, j2 + 120)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_4()
@@ -970,6 +974,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, Color.White, base - 1, base - 1, base, wpag - 120, j2 + 90)
 			d.DrawLine(Pens.Green, x, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_5()
@@ -1024,6 +1029,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, regular_color, r, c, base, wpag - 120, j2 + 60)
 			d.DrawLine(Pens.Green, x, j2 + 120, wpag, j2 + 120)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_6()
@@ -1084,6 +1090,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, Color.White, base - 1, base - 1, base, wpag - 120, j2 + 90)
 			d.DrawLine(Pens.Green, x, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 	Private Sub V_item_7()
 		Dim i As Integer, j As Integer
@@ -1148,6 +1155,7 @@ Public Class DataForm1
 				q.DaiQuadro(d, x + 50 * numero, j2 + 20 * numero, numero)
 			Next
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_8()
@@ -1211,6 +1219,7 @@ Public Class DataForm1
 			abaco.DaiAbaco(d, Color.White, base - 1, base - 1, base, wpag - 120, j2 + 90)
 			d.DrawLine(Pens.Green, dx, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_9()
@@ -1254,6 +1263,7 @@ Public Class DataForm1
 			bg.DaiByte(d, num1, wpag - 300, j2 + 140)
 			d.DrawLine(Pens.Green, dx, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub V_item_10()
@@ -1315,6 +1325,7 @@ Public Class DataForm1
 			bg1.DaiByte(d, 0, wpag - 200, j2 + 90)
 			d.DrawLine(Pens.Green, dx, j2 + 160, wpag, j2 + 160)
 		Next
+		d.Dispose()
 	End Sub
 
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -1426,6 +1437,8 @@ Public Class DataForm1
 		Dim nome As String = "files/istituzione"
 		Dim stringa As String = Me.EditIstituzione.Text.Trim
 		stringa = String.Intern(stringa)
+		' The files folder is made first if it is missing.
+		System.IO.Directory.CreateDirectory("files")
 		FileOpen(1, nome, OpenMode.Output)
 		Print(1, stringa)
 		FileClose(1)

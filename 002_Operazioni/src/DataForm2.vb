@@ -88,6 +88,6 @@ Public Class DataForm2
     Private Sub DataForm2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Keeps a 35 pixel gap below the button panel.
         grdOpeAlunni.Top = Panel1.Height + 35
-        grdOpeAlunni.Height = Me.Height - (Panel1.Height + 35)
+        grdOpeAlunni.Height = Me.ClientSize.Height - (Panel1.Height + 35)
     End Sub
 End Class

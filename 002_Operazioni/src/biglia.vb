@@ -15,6 +15,8 @@ Public Class biglia
         b = bc
         g.DrawEllipse(p, rettangolo)
         g.FillEllipse(b, rettangolo)
+        p.Dispose()
+        bc.Dispose()
     End Sub
 
 End Class

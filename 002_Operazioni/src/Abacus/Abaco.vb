@@ -79,6 +79,7 @@ Public Class Pallino
         pb = New SolidBrush(color1)
         g.DrawEllipse(Pens.Black, New Rectangle(x, y, 20, 10)) 'disegno Pallino e i suoi requisiti
         g.FillEllipse(pb, New Rectangle(x, y, 20, 10))
+        pb.Dispose()
 
     End Sub
 
