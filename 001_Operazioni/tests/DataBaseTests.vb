@@ -59,6 +59,8 @@ Public Class DataBaseTests
             End Using
             Using g As New DataForm2()
                 g.Show()
+                ' The grid fills the window below the buttons, 35 pixels under them.
+                Assert.Equal(g.Panel1.Bottom + 35, g.grdOpeAlunni.Top)
                 Ambiente.Clicca(g, Programma.Carica)
                 Dim righe As DataRowCollection = g.objopeSet.Tables("OpeAlunni").Rows
                 Assert.Equal(2, righe.Count)
@@ -108,6 +110,11 @@ Public Class DataBaseTests
             End Using
             Using f As DataForm1 = Ambiente.Avvia()
                 Assert.Equal("Scuola Collodi", f.EditIstituzione.Text)
+                ' Without the files folder the name is saved all the same.
+                Directory.Delete("files", True)
+                f.EditIstituzione.Text = "Scuola Verga"
+                GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.EditIstituzione, {EventArgs.Empty})
+                Assert.Equal("Scuola Verga", File.ReadAllText("files/istituzione"))
             End Using
         End Using
     End Sub

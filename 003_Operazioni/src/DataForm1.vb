@@ -264,11 +264,11 @@ Partial Public Class DataForm1
 
         Finally
             ' Runs even when the fill fails. Turning constraints back on can raise
-            ' ConstraintException if the loaded rows break them.
-            dataSet.EnforceConstraints = True
+            ' ConstraintException if the loaded rows break them, so the connection is closed first.
 
             ' Close the connection
             OleDbConnection1.Close()
+            dataSet.EnforceConstraints = True
 
         End Try
 
@@ -344,11 +344,11 @@ Partial Public Class DataForm1
             Case 3 'divisioni
                 Select Case livello
 
-                    Case 1, 2, 3, 4, 5 'massima precisione
+                    Case 0, 1, 2, 3, 4, 5 'massima precisione
 
                         If i = 1 Then RisultStr &= vbCrLf & "Risultati delle divisioni " & vbCrLf
 
-                        ' Levels 1 to 5 show a whole quotient and a remainder. For example, a = 17
+                        ' Levels 0 to 5 show a whole quotient and a remainder. For example, a = 17
                         ' and b = 5 give "(i) 3  R= 2". Every division generator keeps b at 1 or
                         ' more, so the division never sees zero.
                         resto = a Mod b
@@ -840,7 +840,7 @@ Partial Public Class DataForm1
                 Loop While Daidifferent(p, s) <> 0
                 Daidifferent(p, s) = 1
 
-            Case 2 To 5
+            Case 0, 2 To 5
                 If a < 99 Then
                     Do
                         ' The +6 and +1 keep the dividend at 6 or more and the divisor at 1 or
@@ -940,8 +940,13 @@ Partial Public Class DataForm1
 
         ' NumSchede has to grow before Intestazione runs, because Intestazione stores the header
         ' in Intesta(NumSchede). Sheets are numbered from 1, and undo, stampato and Intesta hold
-        ' indices up to 50.
+        ' indices up to 50 at first and grow past them with the sheets.
         NumSchede += 1
+        If NumSchede > UBound(stampato) Then
+            ReDim Preserve undo(NumSchede)
+            ReDim Preserve stampato(NumSchede)
+            ReDim Preserve Intesta(NumSchede)
+        End If
         RisultStr = RisultStr & vbCrLf & vbCrLf & Intestazione() & vbCrLf & vbCrLf
         MiaStringa = Intestazione() & vbCrLf & vbCrLf
 
@@ -951,8 +956,8 @@ Partial Public Class DataForm1
         ' division. Each block is added only when its checkbox is ticked.
         For Nec = 0 To UBound(segno)
             'azzera la matrice
-            For Xcdf = 1 To 25
-                For Xcer = 1 To 25
+            For Xcdf = 0 To 99
+                For Xcer = 0 To 99
                     Daidifferent(Xcdf, Xcer) = 0
                 Next
             Next
@@ -1441,7 +1446,8 @@ Partial Public Class DataForm1
         testo = String.Intern(testo)
 
         ' File number 1 is also used in the Load handler, so the two must not be open at the same
-        ' time. Output mode overwrites the whole file, and the "files" folder has to exist.
+        ' time. Output mode overwrites the whole file, and the "files" folder is made if missing.
+        System.IO.Directory.CreateDirectory("files")
         FileOpen(1, flusso, OpenMode.Output)
 
         Print(1, testo)
@@ -1551,11 +1557,10 @@ Partial Public Class DataForm1
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         Dim ios As Integer
 
-        ' Clears every sheet slot, 0 to 50 to match the array bounds, and starts numbering again
-        ' from 1.
+        ' Clears every sheet slot, up to the array bounds, and starts numbering again from 1.
         NumSchede = 0
         MiaStringa = ""
-        For ios = 0 To 50
+        For ios = 0 To UBound(stampato)
             stampato(ios) = False
             undo(ios) = ""
             Intesta(ios) = ""

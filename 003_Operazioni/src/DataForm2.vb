@@ -97,8 +97,8 @@ Public Class DataForm2
     End Sub
 
     Private Sub DataForm2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        ' Grid sits 35 pixels below the panel: panel 40, form 400 gives top 75, height 325.
+        ' Grid sits 35 pixels below the panel: panel 40, client area 400 gives top 75, height 325.
         grdOpeAlunni.Top = Panel1.Height + 35
-        grdOpeAlunni.Height = Me.Height - (Panel1.Height + 35)
+        grdOpeAlunni.Height = Me.ClientSize.Height - (Panel1.Height + 35)
     End Sub
 End Class

@@ -299,8 +299,18 @@ Public Class SchedeTests
     Public Sub NuovaSessione_CancellaSchedeERisultati()
         Using New Ambiente()
             Using f As DataForm1 = Avvia(1, "Addin")
+                ' More than 50 sheets in a session, the last one previewed; after a new session, as
+                ' many again, none previewed.
+                For scheda As Integer = 1 To 51
+                    Ambiente.Premi(f.ToolBar1, 1)
+                Next
                 Ambiente.Dialogo(Sub() Ambiente.Premi(f.ToolBar1, 2))
+                Ambiente.Premi(f.ToolBar1, 5)
+                Assert.Equal(1, Regex.Matches(f.RTB.Text, "Risultati delle addizioni").Count)
                 f.MenuItem2.PerformClick()
+                For scheda As Integer = 1 To 52
+                    Ambiente.Premi(f.ToolBar1, 1)
+                Next
                 Ambiente.Premi(f.ToolBar1, 5)
                 Assert.Equal("", f.RTB.Text)
             End Using
