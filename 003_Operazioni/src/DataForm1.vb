@@ -489,8 +489,8 @@ Partial Public Class DataForm1
                 Loop While p2 + s2 >= 10
                 ' One whole digit and one tenth, with no carry in either place. For example, 3.2 +
                 ' 4.5 = 7.7.
-                p = CDbl(p1) + (CDbl(p2) / 10)
-                s = CDbl(s1) + (CDbl(s2) / 10)
+                p = p1 + p2 / 10
+                s = s1 + s2 / 10
                 'stampa
             Case 8
                 Do
@@ -761,8 +761,8 @@ Partial Public Class DataForm1
                 Loop While p2 < s2
                 ' Same digit rule as whole-number level 3, on one whole digit and one tenth. For
                 ' example, 7.4 - 5.2.
-                p = CDbl(p1) + (CDbl(p2) / 10)
-                s = CDbl(s1) + (CDbl(s2) / 10)
+                p = p1 + p2 / 10
+                s = s1 + s2 / 10
                 'la seguente istruzione serve a fare minuendo pi grande del sottraendo
                 If s > p Then
                     cj = p
@@ -931,12 +931,8 @@ Partial Public Class DataForm1
 
     Private Sub MyPage(ByVal N As Integer)
 
-        Dim r As Boolean = True
         Dim Nec As Integer
-        Dim Xcdf, Xcer As Integer
-        Dim y, u, i, ai, ao, k, ak, al, an As Integer
-        Dim bi, ci, di, ei, fi, yi, gi, hi, ii, lii, mi, oi, pi, qi, ri, si, ti, ui, vi, wi, xi, uci, zi, ai2, ag As Integer
-        Dim aci, abi, aei, afi, aqi, bq, as_, at As Integer
+        Dim i, j As Integer
 
         ' NumSchede has to grow before Intestazione runs, because Intestazione stores the header
         ' in Intesta(NumSchede). Sheets are numbered from 1, and undo, stampato and Intesta hold
@@ -956,13 +952,13 @@ Partial Public Class DataForm1
         ' division. Each block is added only when its checkbox is ticked.
         For Nec = 0 To UBound(segno)
             'azzera la matrice
-            For Xcdf = 0 To 99
-                For Xcer = 0 To 99
-                    Daidifferent(Xcdf, Xcer) = 0
+            For i = 0 To 99
+                For j = 0 To 99
+                    Daidifferent(i, j) = 0
                 Next
             Next
 
-            If Nec = 0 And Addin.Checked = r Then
+            If Nec = 0 And Addin.Checked Then
 
                 MiaStringa &= "ADDIZIONI" & vbCrLf & vbCrLf
 
@@ -971,52 +967,52 @@ Partial Public Class DataForm1
                 Select Case N 'seleziona scheda
 
                     Case 1
-                        For y = 1 To NumOpe
-                            Addizione(NumSchede, y, 20, 9, 0)
+                        For i = 1 To NumOpe
+                            Addizione(NumSchede, i, 20, 9, 0)
                         Next
                     Case 2
-                        For u = 1 To NumOpe
-                            Addizione(NumSchede, u, 10, 10, 0)
+                        For i = 1 To NumOpe
+                            Addizione(NumSchede, i, 10, 10, 0)
                         Next
                     Case 3
                         For i = 1 To NumOpe
                             Addizione(NumSchede, i, 100, 100, 0)
                         Next
                     Case 4
-                        For ai = 1 To NumOpe
-                            Addizione(NumSchede, ai, 1000, 1000, 0)
+                        For i = 1 To NumOpe
+                            Addizione(NumSchede, i, 1000, 1000, 0)
                         Next
                     Case 5
-                        For ao = 1 To NumOpe
-                            Addizione(NumSchede, ao, 1000, 1000, 1000)
+                        For i = 1 To NumOpe
+                            Addizione(NumSchede, i, 1000, 1000, 1000)
                         Next
                     Case 6 'quelle con 3 addendi
-                        For k = 1 To NumOpe
-                            Addizione(NumSchede, k, 1000, 1000, 1000)
+                        For i = 1 To NumOpe
+                            Addizione(NumSchede, i, 1000, 1000, 1000)
                         Next
                     Case 7
-                        For ak = 1 To NumOpe
-                            Addecimale(NumSchede, ak, 1000, 1000, 1000)
+                        For i = 1 To NumOpe
+                            Addecimale(NumSchede, i, 1000, 1000, 1000)
                         Next
                     Case 8
-                        For al = 1 To NumOpe
-                            Addecimale(NumSchede, al, 1000, 1000, 1000)
+                        For i = 1 To NumOpe
+                            Addecimale(NumSchede, i, 1000, 1000, 1000)
                         Next
                     Case 9
-                        For bi = 1 To NumOpe
-                            Addecimale(NumSchede, bi, 1000, 1000, 1000)
+                        For i = 1 To NumOpe
+                            Addecimale(NumSchede, i, 1000, 1000, 1000)
                         Next
                     Case 10
-                        For ci = 1 To NumOpe
-                            Addecimale(NumSchede, ci, 1000, 1000, 1000)
+                        For i = 1 To NumOpe
+                            Addecimale(NumSchede, i, 1000, 1000, 1000)
                         Next
                     Case Else
-                        For an = 1 To NumOpe
-                            Addizione(NumSchede, an, 100, 100, 100)
+                        For i = 1 To NumOpe
+                            Addizione(NumSchede, i, 100, 100, 100)
                         Next
                 End Select
 
-            ElseIf Nec = 1 And Sottrai.Checked = r Then
+            ElseIf Nec = 1 And Sottrai.Checked Then
 
                 MiaStringa &= "SOTTRAZIONI" & vbCrLf & vbCrLf
 
@@ -1028,49 +1024,49 @@ Partial Public Class DataForm1
                             Sottrazione(NumSchede, i, 9, 9, 0)
                         Next
                     Case 2
-                        For di = 1 To NumOpe
-                            Sottrazione(NumSchede, di, 10, 9, 0)
+                        For i = 1 To NumOpe
+                            Sottrazione(NumSchede, i, 10, 9, 0)
                         Next
                     Case 3
-                        For ei = 1 To NumOpe
-                            Sottrazione(NumSchede, ei, 99, 20, 0)
+                        For i = 1 To NumOpe
+                            Sottrazione(NumSchede, i, 99, 20, 0)
                         Next
                     Case 4
-                        For fi = 1 To NumOpe
-                            Sottrazione(NumSchede, fi, 100, 100, 0)
+                        For i = 1 To NumOpe
+                            Sottrazione(NumSchede, i, 100, 100, 0)
                         Next
                     Case 5
-                        For yi = 1 To NumOpe
-                            Sottrazione(NumSchede, yi, 1000, 1000, 0)
+                        For i = 1 To NumOpe
+                            Sottrazione(NumSchede, i, 1000, 1000, 0)
                         Next
                     Case 6
-                        For gi = 1 To NumOpe
-                            Sottrazione(NumSchede, gi, 10000, 10000, 0)
+                        For i = 1 To NumOpe
+                            Sottrazione(NumSchede, i, 10000, 10000, 0)
                         Next
                     Case 7
-                        For hi = 1 To NumOpe
-                            SottDecimale(NumSchede, hi, 10000.0, 10000.0, 0)
+                        For i = 1 To NumOpe
+                            SottDecimale(NumSchede, i, 10000.0, 10000.0, 0)
                         Next
                     Case 8
-                        For ii = 1 To NumOpe
-                            SottDecimale(NumSchede, ii, 1000.0, 1000.0, 0)
+                        For i = 1 To NumOpe
+                            SottDecimale(NumSchede, i, 1000.0, 1000.0, 0)
                         Next
                     Case 9
-                        For lii = 1 To NumOpe
-                            SottDecimale(NumSchede, lii, 1000.0, 1000.0, 0)
+                        For i = 1 To NumOpe
+                            SottDecimale(NumSchede, i, 1000.0, 1000.0, 0)
                         Next
                     Case 10
-                        For mi = 1 To NumOpe
-                            SottDecimale(NumSchede, mi, 1000.0, 1000.0, 0)
+                        For i = 1 To NumOpe
+                            SottDecimale(NumSchede, i, 1000.0, 1000.0, 0)
                         Next
                     Case Else
-                        For oi = 1 To NumOpe
+                        For i = 1 To NumOpe
                             'diversa dalle precedenti finch lascio con valori 100 100
-                            Sottrazione(NumSchede, oi, 10000, 1009, 0)
+                            Sottrazione(NumSchede, i, 10000, 1009, 0)
                         Next
                 End Select
 
-            ElseIf Nec = 2 And Molti.Checked = r Then
+            ElseIf Nec = 2 And Molti.Checked Then
 
                 MiaStringa &= "MOLTIPLICAZIONI" & vbCrLf & vbCrLf
                 'i valori 1 5  ; 10    ; 10    corrispondono ;10 10 ; 100 10 ; 100 20; 100 100; 1000 100  a queste tabelline
@@ -1080,95 +1076,95 @@ Partial Public Class DataForm1
                 Select Case N
 
                     Case 1
-                        For pi = 1 To NumOpe
-                            Moltiplicazione(NumSchede, pi, 10, 5, 0)
+                        For i = 1 To NumOpe
+                            Moltiplicazione(NumSchede, i, 10, 5, 0)
                         Next
                     Case 2
-                        For qi = 1 To NumOpe
-                            Moltiplicazione(NumSchede, qi, 10, 10, 0)
+                        For i = 1 To NumOpe
+                            Moltiplicazione(NumSchede, i, 10, 10, 0)
                         Next
                     Case 3
-                        For ri = 1 To NumOpe
-                            Moltiplicazione(NumSchede, ri, 100, 10, 0)
+                        For i = 1 To NumOpe
+                            Moltiplicazione(NumSchede, i, 100, 10, 0)
                         Next
                     Case 4
-                        For si = 1 To NumOpe
-                            Moltiplicazione(NumSchede, si, 100, 20, 0)
+                        For i = 1 To NumOpe
+                            Moltiplicazione(NumSchede, i, 100, 20, 0)
                         Next
                     Case 5
-                        For ti = 1 To NumOpe
-                            Moltiplicazione(NumSchede, ti, 100, 100, 0)
+                        For i = 1 To NumOpe
+                            Moltiplicazione(NumSchede, i, 100, 100, 0)
                         Next
                     Case 6
-                        For ui = 1 To NumOpe
-                            Moltiplicazione(NumSchede, ui, 1000, 100, 0)
+                        For i = 1 To NumOpe
+                            Moltiplicazione(NumSchede, i, 1000, 100, 0)
                         Next
                     Case 7
-                        For vi = 1 To NumOpe
-                            MoltiDecimale(NumSchede, vi, 90, 90, 0)
+                        For i = 1 To NumOpe
+                            MoltiDecimale(NumSchede, i, 90, 90, 0)
                         Next
                     Case 8
-                        For wi = 1 To NumOpe
-                            MoltiDecimale(NumSchede, wi, 900, 90, 0)
+                        For i = 1 To NumOpe
+                            MoltiDecimale(NumSchede, i, 900, 90, 0)
                         Next
                     Case 9
-                        For xi = 1 To NumOpe
-                            MoltiDecimale(NumSchede, xi, 9000, 90, 0)
+                        For i = 1 To NumOpe
+                            MoltiDecimale(NumSchede, i, 9000, 90, 0)
                         Next
                     Case 10
-                        For uci = 1 To NumOpe
-                            MoltiDecimale(NumSchede, uci, 9900, 90, 0)
+                        For i = 1 To NumOpe
+                            MoltiDecimale(NumSchede, i, 9900, 90, 0)
                         Next
                     Case Else
-                        For zi = 1 To NumOpe
+                        For i = 1 To NumOpe
                             'diversa dalle precedenti finch lascio con sei numeri tra i due
-                            Moltiplicazione(NumSchede, zi, 1000, 20, 0)
+                            Moltiplicazione(NumSchede, i, 1000, 20, 0)
                         Next
 
                 End Select
 
-            ElseIf Nec = 3 And Divi.Checked = r Then
+            ElseIf Nec = 3 And Divi.Checked Then
 
                 MiaStringa &= "DIVISIONI" & vbCrLf & vbCrLf
 
                 Select Case N
 
                     Case 1
-                        For aci = 1 To NumOpe
-                            Divisione(NumSchede, aci, 10, 9, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 10, 9, 0)
                         Next
                     Case 2
-                        For abi = 1 To NumOpe
-                            Divisione(NumSchede, abi, 20, 9, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 20, 9, 0)
                         Next
                     Case 3
-                        For aei = 1 To NumOpe
-                            Divisione(NumSchede, aei, 50, 10, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 50, 10, 0)
                         Next
                     Case 4
-                        For afi = 1 To NumOpe
-                            Divisione(NumSchede, afi, 100, 10, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 100, 10, 0)
                         Next
                     Case 5
-                        For aqi = 1 To NumOpe
-                            Divisione(NumSchede, aqi, 1000, 99, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 1000, 99, 0)
                         Next
                     Case 6
-                        For bq = 1 To NumOpe
-                            Divisione(NumSchede, bq, 1000, 99, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 1000, 99, 0)
                         Next
                     Case 7
-                        For as_ = 1 To NumOpe
-                            DiviDecimale(NumSchede, as_, 100, 20, 0)
+                        For i = 1 To NumOpe
+                            DiviDecimale(NumSchede, i, 100, 20, 0)
                         Next
                     Case 8, 9, 10
-                        For at = 1 To NumOpe
-                            DiviDecimale(NumSchede, at, 1000, 20, 0)
+                        For i = 1 To NumOpe
+                            DiviDecimale(NumSchede, i, 1000, 20, 0)
                         Next
 
                     Case Else
-                        For ag = 1 To NumOpe
-                            Divisione(NumSchede, ag, 1000, 20, 0)
+                        For i = 1 To NumOpe
+                            Divisione(NumSchede, i, 1000, 20, 0)
                         Next
                 End Select
 
@@ -1255,8 +1251,6 @@ Partial Public Class DataForm1
 
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
 
-        Dim st As Boolean = True
-
         Dim indexClicked As Integer = ToolBar1.Buttons.IndexOf(e.Button)
         ' Evaluate which Button was clicked.
         Select Case indexClicked
@@ -1315,7 +1309,7 @@ Partial Public Class DataForm1
                 ' Lists only sheets that were previewed or printed. Every header after the first
                 ' is set off by a blank line.
                 For i = 1 To NumSchede
-                    If stampato(i) = st Then
+                    If stampato(i) Then
                         If i > 1 Then dUndo &= vbCrLf & vbCrLf & Intesta(i) & vbCrLf Else dUndo &= Intesta(i) & vbCrLf
                         dUndo &= undo(i)
                     End If
@@ -1460,12 +1454,10 @@ Partial Public Class DataForm1
     RadioButton2.CheckedChanged, RadioButton3.CheckedChanged, RadioButton4.CheckedChanged, RadioButton5.CheckedChanged, RadioButton6.CheckedChanged, RadioButton7.CheckedChanged, _
      RadioButton8.CheckedChanged, RadioButton9.CheckedChanged, RadioButton10.CheckedChanged
 
-        Dim nu As String = sender.text
-
         ' The level is read from the radio button's caption with Val, so the captions must begin
         ' with the level number. A caption without a leading number gives 0, which falls to the
         ' Case Else branches.
-        livello = Val(nu)
+        livello = Val(sender.Text)
 
 
     End Sub
@@ -1480,11 +1472,10 @@ Partial Public Class DataForm1
         Static chars As Integer ' Indice del primo carattere della pagina corrente
 
         Dim dUndo As String = ""
-        Dim st As Boolean = True
 
         Dim j As Integer
         For j = 1 To NumSchede
-            If stampato(j) = st Then
+            If stampato(j) Then
                 If j > 1 Then dUndo &= vbCrLf & vbCrLf & Intesta(j) & vbCrLf Else dUndo &= Intesta(j) & vbCrLf
                 dUndo &= undo(j)
             End If
