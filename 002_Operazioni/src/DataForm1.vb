@@ -1466,41 +1466,40 @@ Public Class DataForm1
 	End Sub
 
 	Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-		Dim condiz As Boolean = True
 		' The index counts every ToolBar1 button, with the SCHEDA toggle at 0, so 1 is generate, 2
 		' is preview and 3 is print. Reordering the designer list shifts these cases.
 		Select Case ToolBar1.Buttons.IndexOf(e.Button)
 			Case 1      ' click su genera scheda
 				' The radio buttons in GroupBox3 exclude each other and RadioButton1 starts
 				' checked, so exactly one branch runs.
-				If RadioButton1.Checked = condiz Then
+				If RadioButton1.Checked Then
 					Me.RTB.Clear()
 					V_item_1()
-				ElseIf RadioButton2.Checked = condiz Then
+				ElseIf RadioButton2.Checked Then
 					Me.RTB.Clear()
 					V_item_2()
-				ElseIf RadioButton3.Checked = condiz Then
+				ElseIf RadioButton3.Checked Then
 					Me.RTB.Clear()
 					V_item_3()
-				ElseIf RadioButton4.Checked = condiz Then
+				ElseIf RadioButton4.Checked Then
 					Me.RTB.Clear()
 					V_item_4()
-				ElseIf RadioButton5.Checked = condiz Then
+				ElseIf RadioButton5.Checked Then
 					Me.RTB.Clear()
 					V_item_5()
-				ElseIf RadioButton6.Checked = condiz Then
+				ElseIf RadioButton6.Checked Then
 					Me.RTB.Clear()
 					V_item_6()
-				ElseIf RadioButton7.Checked = condiz Then
+				ElseIf RadioButton7.Checked Then
 					Me.RTB.Clear()
 					V_item_7()
-				ElseIf RadioButton8.Checked = condiz Then
+				ElseIf RadioButton8.Checked Then
 					Me.RTB.Clear()
 					V_item_8()
-				ElseIf RadioButton9.Checked = condiz Then
+				ElseIf RadioButton9.Checked Then
 					Me.RTB.Clear()
 					V_item_9()
-				ElseIf RadioButton10.Checked = condiz Then
+				ElseIf RadioButton10.Checked Then
 					Me.RTB.Clear()
 					V_item_10()
 				End If
@@ -1509,16 +1508,16 @@ Public Class DataForm1
 				Try
 					' This single-line If with continuations is one statement, so only the first
 					' checked button picks the document.
-					If RadioButton1.Checked = condiz Then pre.Document = Item_1 _
-					Else If RadioButton2.Checked = condiz Then pre.Document = Item_2 _
-					Else If RadioButton3.Checked = condiz Then pre.Document = Item_3 _
-					Else If RadioButton4.Checked = condiz Then pre.Document = Item_4 _
-					Else If RadioButton5.Checked = condiz Then pre.Document = Item_5 _
-					Else If RadioButton6.Checked = condiz Then pre.Document = Item_6 _
-					Else If RadioButton7.Checked = condiz Then pre.Document = Item_7 _
-					Else If RadioButton8.Checked = condiz Then pre.Document = Item_8 _
-					Else If RadioButton9.Checked = condiz Then pre.Document = Item_9 _
-					Else If RadioButton10.Checked = condiz Then pre.Document = Item_10
+					If RadioButton1.Checked Then pre.Document = Item_1 _
+					Else If RadioButton2.Checked Then pre.Document = Item_2 _
+					Else If RadioButton3.Checked Then pre.Document = Item_3 _
+					Else If RadioButton4.Checked Then pre.Document = Item_4 _
+					Else If RadioButton5.Checked Then pre.Document = Item_5 _
+					Else If RadioButton6.Checked Then pre.Document = Item_6 _
+					Else If RadioButton7.Checked Then pre.Document = Item_7 _
+					Else If RadioButton8.Checked Then pre.Document = Item_8 _
+					Else If RadioButton9.Checked Then pre.Document = Item_9 _
+					Else If RadioButton10.Checked Then pre.Document = Item_10
 					' ShowDialog raises PrintPage, which draws a new random sheet every time the
 					' preview is shown.
 					' Under Mono the preview prints through its own controller only when the document
@@ -1537,16 +1536,16 @@ Public Class DataForm1
 			Case 3  'click su stampa
 				Dim prin As New PrintDialog()
 
-				If RadioButton1.Checked = condiz Then prin.Document = Item_1 _
-				Else If RadioButton2.Checked = condiz Then prin.Document = Item_2 _
-				Else If RadioButton3.Checked = condiz Then prin.Document = Item_3 _
-				Else If RadioButton4.Checked = condiz Then prin.Document = Item_4 _
-				Else If RadioButton5.Checked = condiz Then prin.Document = Item_5 _
-				Else If RadioButton6.Checked = condiz Then prin.Document = Item_6 _
-				Else If RadioButton7.Checked = condiz Then prin.Document = Item_7 _
-				Else If RadioButton8.Checked = condiz Then prin.Document = Item_8 _
-				Else If RadioButton9.Checked = condiz Then prin.Document = Item_9 _
-				Else If RadioButton10.Checked = condiz Then prin.Document = Item_10
+				If RadioButton1.Checked Then prin.Document = Item_1 _
+				Else If RadioButton2.Checked Then prin.Document = Item_2 _
+				Else If RadioButton3.Checked Then prin.Document = Item_3 _
+				Else If RadioButton4.Checked Then prin.Document = Item_4 _
+				Else If RadioButton5.Checked Then prin.Document = Item_5 _
+				Else If RadioButton6.Checked Then prin.Document = Item_6 _
+				Else If RadioButton7.Checked Then prin.Document = Item_7 _
+				Else If RadioButton8.Checked Then prin.Document = Item_8 _
+				Else If RadioButton9.Checked Then prin.Document = Item_9 _
+				Else If RadioButton10.Checked Then prin.Document = Item_10
 				' Nothing prints unless the dialog returns OK. Print raises PrintPage again, so a
 				' fresh sheet is drawn.
 				If prin.ShowDialog() = DialogResult.OK Then

@@ -40,7 +40,7 @@ Public Class DataForm2
 
     Sub UpdateDataSet()
 
-        Dim DA As DataForm1 = New DataForm1()
+        Dim objDataForm As DataForm1 = New DataForm1()
         Dim dsChanges As opeSet = New opeSet()
 
         ' Ensure all edits are committed. 
@@ -51,7 +51,7 @@ Public Class DataForm2
 
         If Not (dsChanges Is Nothing) Then
             Try
-                DA.UpdateDataSource(dsChanges)
+                objDataForm.UpdateDataSource(dsChanges)
                 ' Merging the sent rows back keeps any values written during the update.
                 ' AcceptChanges then marks every row unchanged.
                 objopeSet.Merge(dsChanges)
@@ -64,13 +64,13 @@ Public Class DataForm2
     End Sub
 
     Sub LoadDataSet()
-        Dim DA As DataForm1 = New DataForm1()
+        Dim objDataForm As DataForm1 = New DataForm1()
         Dim dsTemp As opeSet = New opeSet()
 
         ' Load data into a temporary DataSet. 
         Try
             ' Filling a separate set first leaves the grid's rows untouched if loading fails.
-            DA.FillDataSet(dsTemp)
+            objDataForm.FillDataSet(dsTemp)
         Catch ex As System.Exception
             Throw ex
         End Try

@@ -86,6 +86,5 @@ Partial Public Class DataForm3
                 ' save.
                 objopeSet.RejectChanges()
         End Select
-        Dim i As Integer
     End Sub
 End Class
