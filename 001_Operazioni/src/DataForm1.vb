@@ -711,31 +711,30 @@ Public Class DataForm1
 
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
         ' Verifica quale bottone della toolbar è stato premuto.
-        Dim yesnocase As Boolean = True
 
         ' Indexes follow the toolbar order: 0 is the SCHEDA toggle, 1 draws the on-screen preview,
         ' 2 opens the print preview and 3 prints.
         Select Case ToolBar1.Buttons.IndexOf(e.Button)
             ' Visualizza Preview
             Case 1
-                If RadioButton1.Checked = yesnocase Then
+                If RadioButton1.Checked Then
                     RTB.Clear()
                     ' The on-screen preview draws straight onto RTB through CreateGraphics, which
                     ' keeps nothing, so any repaint of RTB wipes it.
                     V_item_1()
-                ElseIf RadioButton2.Checked = yesnocase Then
+                ElseIf RadioButton2.Checked Then
                     RTB.Clear()
                     V_item_2()
-                ElseIf RadioButton3.Checked = yesnocase Then
+                ElseIf RadioButton3.Checked Then
                     RTB.Clear()
                     V_item_3()
-                ElseIf RadioButton4.Checked = yesnocase Then
+                ElseIf RadioButton4.Checked Then
                     RTB.Clear()
                     V_item_4()
-                ElseIf RadioButton5.Checked = yesnocase Then
+                ElseIf RadioButton5.Checked Then
                     RTB.Clear()
                     V_item_5()
-                ElseIf RadioButton6.Checked = yesnocase Then
+                ElseIf RadioButton6.Checked Then
                     RTB.Clear()
                     V_item_6()
                 End If
@@ -745,17 +744,17 @@ Public Class DataForm1
 
                 Try
                     ' Assegno all'oggetto dialogo di preview il documento da stampare tra quelli disponibili
-                    If RadioButton1.Checked = yesnocase Then
+                    If RadioButton1.Checked Then
                         printPreviewDialog1.Document = Item_1
-                    ElseIf RadioButton2.Checked = yesnocase Then
+                    ElseIf RadioButton2.Checked Then
                         printPreviewDialog1.Document = Item_2
-                    ElseIf RadioButton3.Checked = yesnocase Then
+                    ElseIf RadioButton3.Checked Then
                         printPreviewDialog1.Document = Item_3
-                    ElseIf RadioButton4.Checked = yesnocase Then
+                    ElseIf RadioButton4.Checked Then
                         printPreviewDialog1.Document = Item_4
-                    ElseIf RadioButton5.Checked = yesnocase Then
+                    ElseIf RadioButton5.Checked Then
                         printPreviewDialog1.Document = Item_5
-                    ElseIf RadioButton6.Checked = yesnocase Then
+                    ElseIf RadioButton6.Checked Then
                         printPreviewDialog1.Document = Item_6
                     End If
                     ' The preview dialog renders its pages by calling the matching PrintPage
@@ -780,17 +779,17 @@ Public Class DataForm1
                 Dim classPrintDialog As System.Windows.Forms.PrintDialog = New System.Windows.Forms.PrintDialog
 
                 ' Seleziona il documento da stampare tra quelli disponibili
-                If RadioButton1.Checked = yesnocase Then
+                If RadioButton1.Checked Then
                     classPrintDialog.Document = Item_1
-                ElseIf RadioButton2.Checked = yesnocase Then
+                ElseIf RadioButton2.Checked Then
                     classPrintDialog.Document = Item_2
-                ElseIf RadioButton3.Checked = yesnocase Then
+                ElseIf RadioButton3.Checked Then
                     classPrintDialog.Document = Item_3
-                ElseIf RadioButton4.Checked = yesnocase Then
+                ElseIf RadioButton4.Checked Then
                     classPrintDialog.Document = Item_4
-                ElseIf RadioButton5.Checked = yesnocase Then
+                ElseIf RadioButton5.Checked Then
                     classPrintDialog.Document = Item_5
-                ElseIf RadioButton6.Checked = yesnocase Then
+                ElseIf RadioButton6.Checked Then
                     classPrintDialog.Document = Item_6
                 End If
                 If classPrintDialog.ShowDialog() = DialogResult.OK Then
@@ -2058,7 +2057,6 @@ xc:
         ' Static keeps the character offset between PrintPage calls of the same job. It goes back
         ' to zero only after the last page, so any new job must begin with it at zero.
         Static posizione As Integer
-        Dim sivero As Boolean = True
         Dim format As StringFormat
         Dim k, caratteri, linee, righe, altz, larg, sx, st, temp As Integer
         Dim layout As RectangleF
@@ -2067,7 +2065,7 @@ xc:
         ' Sheets are read from index 1 to NumSchede, so index 0 of stampato, Intesta and undo is
         ' not used here and NumSchede must stay at or below 50.
         For k = 1 To NumSchede
-            If stampato(k) = sivero Then
+            If stampato(k) Then
                 If k > 1 Then
                     testo = testo & vbCrLf & vbCrLf & Intesta(k) & vbCrLf
                 Else

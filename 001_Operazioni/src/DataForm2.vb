@@ -54,7 +54,7 @@ Public Class DataForm2
     ''' for another try.
     ''' </summary>
     Public Sub UpdateDataSet()
-        Dim OpeAlunni As New DataForm1
+        Dim objDataForm As New DataForm1
         Dim objopeSet2 As New opeSet
 
         'Ends the current edit
@@ -68,7 +68,7 @@ Public Class DataForm2
             Try
 
                 'Updates the data
-                OpeAlunni.UpdateDataSource(objopeSet2)
+                objDataForm.UpdateDataSource(objopeSet2)
 
                 ' AcceptChanges then marks every row unchanged, so the same rows are not sent
                 ' again.
@@ -88,13 +88,13 @@ Public Class DataForm2
     ''' also drops any pending edits.
     ''' </summary>
     Public Sub LoadDataSet()
-        Dim OpeAlunni As New DataForm1
+        Dim objDataForm As New DataForm1
         Dim objopeSet2 As New opeSet
 
         Try
 
             'Loads data into the DataSet
-            OpeAlunni.FillDataSet(objopeSet2)
+            objDataForm.FillDataSet(objopeSet2)
         Catch exc As System.Exception
             Throw exc
         End Try

@@ -27,10 +27,8 @@ Public Class Pallino
     ''' </summary>
     Public Sub DaiPallino(ByVal g As Graphics, ByVal color1 As Color, ByVal x As Integer, ByVal y As Integer)
         Dim brush1 As New SolidBrush(color1)
-        Dim B As Brush
-        B = brush1
         g.DrawEllipse(System.Drawing.Pens.Black, New Rectangle(x, y, 20, 10))
-        g.FillEllipse(B, New Rectangle(x, y, 20, 10))
+        g.FillEllipse(brush1, New Rectangle(x, y, 20, 10))
         brush1.Dispose()
     End Sub
 End Class
