@@ -243,7 +243,7 @@ Public Class DataForm1
                         ' Mod on Double gives the remainder and Int gives the whole quotient: 17 :
                         ' 5 gives 3 R= 2.
                         Resto = a Mod b
-                        RisultStr = RisultStr & "(" & i.ToString & ") " & Int(a / b).ToString & "  R= " & CStr(Resto) & " "
+                        RisultStr = RisultStr & "(" & i.ToString & ") " & Int(a / b).ToString & "  R= " & Resto & " "
                     Case 7, 8, 9, 10 'Divisione decimale
                         Dim risD As Double
                         risD = a / b
@@ -865,8 +865,7 @@ Public Class DataForm1
                     e.Graphics.DrawString(colonne(i), MyFont, Brushes.Green, xs + (100 * (i + 1) - 50), ys - 20)
                 End If
                 AreaRet = New Rectangle(xs + (100 * i), ys + (120 * j), 100, 120)
-                Dim repozz As Rectangle = AreaRet
-                e.Graphics.DrawRectangle(Pens.Blue, repozz)
+                e.Graphics.DrawRectangle(Pens.Blue, AreaRet)
             Next
         Next
         ' The grid is 480 high, so the instructions start 20 below it.
@@ -893,7 +892,7 @@ ripeti:
             Else
                 GoTo ripeti
             End If
-            f1 = New Bitmap("files/images/varie/" & CStr(dp) & ".png")
+            f1 = New Bitmap("files/images/varie/" & dp & ".png")
             ' disegno
             Dim yi As Integer = ys + (60 * j)
 xc:
@@ -987,7 +986,7 @@ ripeti:
             Else
                 GoTo ripeti
             End If
-            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & qq & ".png")
             ' disegno
             Dim yi As Integer = y - 30
 xc:
@@ -1066,7 +1065,7 @@ xc:
             Loop While ImmagineList(qq)
             ImmagineList(qq) = True ' If the card is not present it follows that it is set as a selected and thus we set as taken (True)
 
-            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & qq & ".png")
             e.Graphics.DrawString(stringa, MyFont, Brushes.Blue, y, ypar)
             e.Graphics.DrawImage(f1, 215, ypar - 10)
 
@@ -1149,7 +1148,7 @@ xc:
             For zz1 = 1 To nummax
                 ' Pictures may repeat within a card, because only the count matters here.
                 qq = CInt(Rnd() * 14)
-                f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
+                f1 = New Bitmap("files/images/varie/" & qq & ".png")
                 e.Graphics.DrawImage(f1, zz1 * yz, ypar)
             Next   ' zz1
             Do
@@ -1245,7 +1244,7 @@ xc:
                 ' CInt rounds, so y2 runs from 0 to numdig - 1, and the two end values come up
                 ' half as often as the others.
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 ' Rnd() * 1 rounded gives 0 or 1 about equally often. A 0 mirrors the picture, so
                 ' repeated pictures still look different.
                 z0 = CInt(Rnd() * 1)
@@ -1274,7 +1273,7 @@ xc:
             End If
             For v1 = 1 To rand2
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX
@@ -1380,7 +1379,7 @@ xc:
             numdig = cadir.GetFiles().Length
             For v1 = 1 To rand1
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX
@@ -1400,7 +1399,7 @@ xc:
             numdig = cadir.GetFiles().Length
             For v1 = 1 To rand2
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX
@@ -1475,8 +1474,7 @@ xc:
                     g.DrawString(colonne(dia), MyFont, Brushes.Green, ys + (100 * (dia + 1) - 50), xs - 20)
                 End If
                 AreaRet = New Rectangle(ys + (100 * dia), xs + (120 * z), 100, 120)
-                Dim repozz As Rectangle = AreaRet
-                g.DrawRectangle(Pens.Blue, repozz)
+                g.DrawRectangle(Pens.Blue, AreaRet)
             Next
         Next
         xs = xs + 500
@@ -1485,7 +1483,7 @@ xc:
         ' checks, so they may repeat.
         For z = 0 To 6
             dp = CInt(Rnd() * 9)
-            f1 = New Bitmap("files/images/varie/" & CStr(dp) & ".png")
+            f1 = New Bitmap("files/images/varie/" & dp & ".png")
             ' disegno
             Dim yi As Integer = xs + (50 * z)
             diax = CInt(Rnd() * 3)
@@ -1552,14 +1550,13 @@ xc:
             'colonne
             g.DrawLine(Pens.Blue, ys + (100 * (i + 1)), xs, ys + (100 * (i + 1)), xs + 520)
             AreaRet = New Rectangle(ys + (100 * i), xs + (120 * j), 100, 120)
-            Dim repozz As Rectangle = AreaRet
 
         Next
         xs = xs + 580
         ys = ys - 50
         For j = 0 To 6
             qq = CInt(Rnd() * 9)
-            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & qq & ".png")
             ' disegno
             Dim yi As Integer = xs + (30 * j)
             diax = CInt(Rnd() * 3)
@@ -1629,7 +1626,7 @@ xc:
                 qq = CInt(Rnd() * 14)
             Loop While ImmagineList(qq)
             ImmagineList(qq) = True
-            f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
+            f1 = New Bitmap("files/images/varie/" & qq & ".png")
             g.DrawString(stringa, MyFont, Brushes.Blue, ys, ypar)
             g.DrawImage(f1, 110, ypar - 10)
 
@@ -1708,7 +1705,7 @@ xc:
             maxrang = nummax
             For zz1 = 1 To nummax
                 qq = CInt(Rnd() * 14)
-                f1 = New Bitmap("files/images/varie/" & CStr(qq) & ".png")
+                f1 = New Bitmap("files/images/varie/" & qq & ".png")
                 g.DrawImage(f1, zz1 * yz, ypar)
             Next   ' zz1
             Do
@@ -1804,7 +1801,7 @@ xc:
             End If
             For v1 = 1 To rand1
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX
@@ -1828,7 +1825,7 @@ xc:
             End If
             For v1 = 1 To rand2
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX
@@ -1931,7 +1928,7 @@ xc:
             numdig = cadir.GetFiles().Length
             For v1 = 1 To rand1
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX
@@ -1951,7 +1948,7 @@ xc:
             numdig = cadir.GetFiles().Length
             For v1 = 1 To rand2
                 y2 = CInt(Rnd() * (numdig - 1))  ' Sceglie immagine dalla cartella corrente
-                f = New Bitmap(CStr(y2) & ".png")
+                f = New Bitmap(y2 & ".png")
                 z0 = CInt(Rnd() * 1)
                 If z0 = 0 Then
                     rotaz = System.Drawing.RotateFlipType.RotateNoneFlipX

@@ -1279,7 +1279,7 @@ Partial Public Class DataForm1
                     ' Marks the current sheet so its answers are included when the answers are
                     ' shown or printed.
                     stampato(NumSchede) = True
-                Catch InvalidPrinterException As Exception
+                Catch ex As Exception
                     MessageBox.Show("An error occurred while trying to load the document for Print Preview. Make sure you currently have access to a printer. A printer must be connected and accessible for Print Preview to work.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
@@ -1332,7 +1332,7 @@ Partial Public Class DataForm1
                     PreviewDlg.Document.PrintController = Nothing
                     PreviewDlg.ShowDialog()
                     PreviewDlg.Document.PrintController = controllo
-                Catch InvalidPrinterException As Exception
+                Catch ex As Exception
                     MessageBox.Show("An error occurred while trying to load the document for Print Preview. Make sure you currently have access to a printer. A printer must be connected and accessible for Print Preview to work.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
